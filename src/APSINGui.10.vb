@@ -37,6 +37,12 @@ Partial Public Class APSINGui
         PM_EXT = &H80
         LFO = &H100
         FMPM_LFG = &H200
+        FREQ = SWE_FREQ Or LIST
+        POW1_FREQ0 = SWE_POW Or SWE_FREQ Or LIST
+        AM_EXT = AM_INT
+        PHAS_EXT = FM_EXT
+        RAMP_SWEEP_REPEAT = SWE_FREQ Or SWE_POW
+        ALLEXCEPTPULM = SWE_POW Or SWE_FREQ Or LIST Or AM_INT Or PULSE_EXT Or FM_EXT Or PM_EXT Or FMPM_LFG
     End Enum
 
     Private Enum PEVERS
@@ -175,7 +181,7 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub btnCalDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCalDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalDownload.Click
         ' Polling is suspended here and resumed at the end of the method on every path.
         apsinpoll.susp()
         ProgressObj = New Progress
@@ -243,7 +249,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub btnSynthlutDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSynthlutDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSynthlutDownload.Click
         ProgressObj = New Progress
         If apc.connected Then
             If sfd1.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -317,7 +323,7 @@ Partial Public Class APSINGui
     ' This method will be called by the apsinpoll object 
     ' if a communication timeout is indicated.
     '*********************************************************************
-    Private Sub handleTimeout()
+    Private Sub handleTimeout() Handles apc.evTimeout
         ' The connection is always closed after a timeout, whatever state it is in.
         MsgBox("Communication timeout. Check LAN Connection and reconnect.", MsgBoxStyle.Critical, "Timeout")
 
@@ -387,7 +393,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Public Function IsMsg(ByVal buf As String, ByVal msg As String) As Boolean
+    Public Shared Function IsMsg(ByVal buf As String, ByVal msg As String) As Boolean
         ' This is a case-insensitive prefix test. A buf shorter than msg gives False, and an empty
         ' msg matches any buf.
         If buf.Length < msg.Length Then
@@ -401,7 +407,7 @@ Partial Public Class APSINGui
     End Function
 
     '----------------------------------------------------------------------------
-    Private Sub btnDisablePolling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDisablePolling_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDisablePolling.Click
         ' DebugPollSusp tracks only this button's suspension, separate from the suspend and resume
         ' done around uploads.
         If DebugPollSusp Then
@@ -416,12 +422,12 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnDebugSendCmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDebugSendCmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDebugSendCmd.Click
         apsin_puts(TextBox9.Text)
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnDbgSendSerialno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDbgSendSerialno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDbgSendSerialno.Click
         apc.aJob(New APQUERY("mserial-no=" + tbSerialNo.Text + "/", AddressOf SerialNoCallback))
     End Sub
 
@@ -430,12 +436,12 @@ Partial Public Class APSINGui
         MsgBox("Serial No. updated")
     End Sub
     '----------------------------------------------------------------------------
-    Private Sub btnAVRCmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAVRCmd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAVRCmd.Click
         apsin_puts("debugavr=" + tbAVRCmd.Text + "/")
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnFWGetFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFWGetFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFWGetFile.Click
         Dim HCfile As String = ""
         Dim RCMfile As String = ""
 
@@ -444,7 +450,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModelAuto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModelAuto_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModelAuto.CheckedChanged
 
         ' In auto mode the manual option boxes are locked and the model is queried from the
         ' device.
@@ -481,7 +487,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModel6G_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModel6G_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModel6G.CheckedChanged
         ' Option boxes are ignored while auto is checked, so changes made to them in auto mode do
         ' not alter the model.
         If cbModelAuto.Checked Then
@@ -493,7 +499,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModelLFO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModelLFO_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModelLFO.CheckedChanged
         If cbModelAuto.Checked Then
             Return
         End If
@@ -503,7 +509,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModelALC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModelALC_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModelALC.CheckedChanged
         If cbModelAuto.Checked Then
             Return
         End If
@@ -513,7 +519,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModelPE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModelPE_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModelPE.CheckedChanged
         If cbModelAuto.Checked Then
             Return
         End If
@@ -523,7 +529,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub cbModelFmPm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbModelFmPm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbModelFmPm.CheckedChanged
         If cbModelAuto.Checked Then
             Return
         End If
@@ -532,7 +538,7 @@ Partial Public Class APSINGui
         ApplyAPSINModel()
     End Sub
     '----------------------------------------------------------------------------
-    Private Sub tbPEVersion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tbPEVersion_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbPEVersion.TextChanged
         If cbModelAuto.Checked Then
             Return
         End If
@@ -542,7 +548,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnPowAlcDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPowAlcDebug_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPowAlcDebug.Click
         ' The flag and the colour change when the command is queued, not when the device confirms
         ' it.
         If PowAlc Then
@@ -557,7 +563,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnAmGetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAmGetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAmGetData.Click
         If sfd1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim fnm As String = sfd1.FileName
 
@@ -586,13 +592,13 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         apFmPmCal = New APSINFMPMCAL(Me)
         apFmPmCal.Show()
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub btnEattApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEattApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEattApply.Click
 
 
         ' Each box sets one bit: A=1, B=2, C=4, D=8. Example: A and C checked sends "tae=5/".
@@ -616,40 +622,40 @@ Partial Public Class APSINGui
 
     End Sub
 
-    Private Sub cbEattA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbEattA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEattA.CheckedChanged
         ' A change is sent at once only when immediate mode is on; otherwise it waits for Apply.
         If cbEattImm.Checked Then
             btnEattApply_Click(Nothing, Nothing)
         End If
     End Sub
 
-    Private Sub cbEattB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbEattB_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEattB.CheckedChanged
         If cbEattImm.Checked Then
             btnEattApply_Click(Nothing, Nothing)
         End If
     End Sub
 
-    Private Sub cbEattC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbEattC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEattC.CheckedChanged
         If cbEattImm.Checked Then
             btnEattApply_Click(Nothing, Nothing)
         End If
     End Sub
 
-    Private Sub cbEattD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbEattD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEattD.CheckedChanged
         If cbEattImm.Checked Then
             btnEattApply_Click(Nothing, Nothing)
         End If
     End Sub
 
-    Private Sub cbPollSystErr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbPollSystErr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbPollSystErr.CheckedChanged
         apsinpoll.PollSystErr = cbPollSystErr.Checked
     End Sub
 
-    Private Sub debugAPSINComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub debugAPSINComm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles debugAPSINComm.Click
         apc.DebugOpen()
     End Sub
 
-    Private Sub btnAdfApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdfApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdfApply.Click
         ' The registers go out from R5 down to R0, each as an 8-digit hex word, and the band is
         ' set after them.
         apsin_puts("DIAG:SPIW 131,4," + AdfBin2HexString(tbAdfR5.Text))
@@ -693,14 +699,14 @@ Partial Public Class APSINGui
     End Function
 
 
-    Private Sub btnAdfSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdfSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdfSend.Click
         ' Each line of the box goes out as a separate command, in the order shown.
         For Each Line As String In tbAdfCmd.Lines
             apsin_puts(Line)
         Next
     End Sub
 
-    Private Sub btnSendBinary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSendBinary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendBinary.Click
 
         If opf1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim cfg As String = opf1.FileName

@@ -522,13 +522,13 @@ Partial Public Class APSINGui
         'GroupBox12
         '
         Me.GroupBox12.Controls.Add(Me.Label17)
-        Me.GroupBox12.Controls.Add(Me.TextBox3)
-        Me.GroupBox12.Controls.Add(Me.CheckBox5)
-        Me.GroupBox12.Controls.Add(Me.CheckBox6)
-        Me.GroupBox12.Controls.Add(Me.CheckBox7)
-        Me.GroupBox12.Controls.Add(Me.CheckBox8)
-        Me.GroupBox12.Controls.Add(Me.CheckBox9)
-        Me.GroupBox12.Controls.Add(Me.CheckBox10)
+        Me.GroupBox12.Controls.Add(Me.tbPEVersion)
+        Me.GroupBox12.Controls.Add(Me.cbModelFmPm)
+        Me.GroupBox12.Controls.Add(Me.cbModelLFO)
+        Me.GroupBox12.Controls.Add(Me.cbModelALC)
+        Me.GroupBox12.Controls.Add(Me.cbModel6G)
+        Me.GroupBox12.Controls.Add(Me.cbModelPE)
+        Me.GroupBox12.Controls.Add(Me.cbModelAuto)
         Me.GroupBox12.Location = New System.Drawing.Point(422, 78)
         Me.GroupBox12.Name = "GroupBox12"
         Me.GroupBox12.Size = New System.Drawing.Size(182, 80)
@@ -631,9 +631,9 @@ Partial Public Class APSINGui
         '
         Me.GroupBox11.Controls.Add(Me.Label18)
         Me.GroupBox11.Controls.Add(Me.Label19)
-        Me.GroupBox11.Controls.Add(Me.TextBox4)
-        Me.GroupBox11.Controls.Add(Me.Button6)
-        Me.GroupBox11.Controls.Add(Me.TextBox6)
+        Me.GroupBox11.Controls.Add(Me.tbFWSerialNo)
+        Me.GroupBox11.Controls.Add(Me.btnFWGetFile)
+        Me.GroupBox11.Controls.Add(Me.tbFWPath)
         Me.GroupBox11.Location = New System.Drawing.Point(389, 3)
         Me.GroupBox11.Name = "GroupBox11"
         Me.GroupBox11.Size = New System.Drawing.Size(217, 69)
@@ -772,12 +772,12 @@ Partial Public Class APSINGui
         '
         'GroupBox8
         '
-        Me.GroupBox8.Controls.Add(Me.Button8)
+        Me.GroupBox8.Controls.Add(Me.debugAPSINComm)
         Me.GroupBox8.Controls.Add(Me.Label129)
-        Me.GroupBox8.Controls.Add(Me.Button9)
+        Me.GroupBox8.Controls.Add(Me.btnAVRCmd)
         Me.GroupBox8.Controls.Add(Me.btnDebugSendCmd)
-        Me.GroupBox8.Controls.Add(Me.TextBox8)
-        Me.GroupBox8.Controls.Add(Me.Button11)
+        Me.GroupBox8.Controls.Add(Me.tbAVRCmd)
+        Me.GroupBox8.Controls.Add(Me.btnDisablePolling)
         Me.GroupBox8.Controls.Add(Me.Label130)
         Me.GroupBox8.Controls.Add(Me.TextBox9)
         Me.GroupBox8.Location = New System.Drawing.Point(6, 185)

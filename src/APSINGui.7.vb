@@ -7,7 +7,7 @@ Imports System.Net.Sockets
 Partial Public Class APSINGui
     Inherits System.Windows.Forms.Form
 
-    Private Sub rbFmpmSour_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbFmpmSour_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbFmpmSourExt.CheckedChanged
         If rbFmpmSourExt.Checked Then
             pFmpmSourInt.Visible = False
             lblFmValue.Text = "Sensitivity"
@@ -46,7 +46,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub btnFmStat_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFmStat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFmStat.Click
         If apc.connected Then
             If SweListMod And SLMEnum.FM_EXT Then
                 apsin_puts("FM:STAT OFF")
@@ -69,7 +69,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub apFmSens_ValueChanged()
+    Private Sub apFmSens_ValueChanged() Handles apFmSens.ValueChanged
         If apc.connected Then
             If isSLM(SLMEnum.FM_EXT) Then
                 If rbFmpmSourExt.Checked Then
@@ -85,7 +85,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub btnPmStat_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPmStat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPmStat.Click
         If apc.connected Then
             If SweListMod And SLMEnum.PM_EXT Then
                 apsin_puts("PM:STAT OFF")
@@ -106,7 +106,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub apPmSens_ValueChanged()
+    Private Sub apPmSens_ValueChanged() Handles apPmSens.ValueChanged
         If apc.connected Then
             If isSLM(SLMEnum.PM_EXT) Then
                 If rbFmpmSourExt.Checked Then
@@ -146,12 +146,12 @@ Partial Public Class APSINGui
 
     End Sub
 
-    Public Sub apFmpmFreq_ValueChanged()
+    Public Sub apFmpmFreq_ValueChanged() Handles apFmpmFreq.ValueChanged
         ' The internal FM/PM rate is set through the LFO frequency command.
         apsin_puts("LFO:FREQ " & APConv.ToStr(apFmpmFreq.GetVal()))
     End Sub
 
-    Private Sub gbPm_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub gbPm_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles gbPm.EnabledChanged
         If gbPm.Enabled = True Then
             btnPmStat.BackColor = Color.OrangeRed
         Else
@@ -159,7 +159,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub btnmod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnmod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmod.Click
         If apc.connected Then
             If SweListMod And SLMEnum.PULSE_INT Then
                 apsin_puts("PULM:STAT OFF")
@@ -197,7 +197,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub cbPulmPol_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbPulmPol_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPulmPol.CheckedChanged
         ' EnableAutoSend is False while SetGUIDefaults resets the controls, so those resets send
         ' nothing.
         If EnableAutoSend Then
@@ -215,11 +215,11 @@ Partial Public Class APSINGui
         ' current value raises no CheckedChanged.
         cbPulmPolExt.Checked = cbPulmPol.Checked
     End Sub
-    Private Sub cbPulmPolExt_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbPulmPolExt_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbPulmPolExt.CheckedChanged
         cbPulmPol.Checked = cbPulmPolExt.Checked
     End Sub
 
-    Private Sub chbExtPulse_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chbExtPulse_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbextpulse.CheckedChanged
         ' External pulse cannot be used while internal AM is on.
         If isnotSLM(SLMEnum.AM_INT) Then
             If EnableAutoSend Then
@@ -243,11 +243,11 @@ Partial Public Class APSINGui
             chbextpulse.Checked = False
         End If
     End Sub
-    Public Sub appulsewidth1_ValueChanged()
+    Public Sub appulsewidth1_ValueChanged() Handles Appulsewidth1.timechange
         apsin_puts("PULM:INT:WIDT " & Appulsewidth1.gettime() & " MS", ReplaceID.PULM_INT_WIDT)
     End Sub
 
-    Private Sub appwPulmIntPer_timechange()
+    Private Sub appwPulmIntPer_timechange() Handles appwPulmIntPer.timechange
         apsin_puts("PULM:INT:PER " & appwPulmIntPer.gettime() & " MS", ReplaceID.PULM_INT_PER)
     End Sub
 
@@ -291,7 +291,7 @@ err1:
         End If
     End Sub
 
-    Private Sub btnAMStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAMStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAMStat.Click
         If btnAMStat.Text = "OFF" Then
             ' AM may start only when no flag other than AM_INT and the excluded ramp/sweep flags
             ' is set, and external pulse is off.
@@ -320,26 +320,26 @@ err1:
         End If
     End Sub
 
-    Private Sub apAMIntFreq_ValueChanged()
+    Private Sub apAMIntFreq_ValueChanged() Handles apAMIntFreq.ValueChanged
         apsin_puts("AM:INT:FREQ " & APConv.ToStr(CInt(apAMIntFreq.GetVal())))
     End Sub
-    Private Sub apAMDept_ValueChanged()
+    Private Sub apAMDept_ValueChanged() Handles apAMDept.ValueChanged
         apsin_puts("AM:DEPT " & APConv.ToStr(CInt(apAMDept.GetVal())) & "PCT", ReplaceID.AM_DEPT)
     End Sub
 
-    Private Sub rbLfoSourPulm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoSourPulm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoSourPulm.CheckedChanged
         If rbLfoSourPulm.Checked Then
             apsin_puts("LFO:SOUR PULM")
         End If
     End Sub
 
-    Private Sub rbLfoSourTrig_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoSourTrig_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoSourTrig.CheckedChanged
         If rbLfoSourTrig.Checked Then
             apsin_puts("LFO:SOUR TRIG")
         End If
     End Sub
 
-    Private Sub rbLfoSourLfg_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoSourLfg_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoSourLfg.CheckedChanged
         If rbLfoSourLfg.Checked Then
             apsin_puts("LFO:SOUR LFG")
             gbLfoLfg.Enabled = True
@@ -361,21 +361,21 @@ err1:
         apsin_puts("LFO:AMPL " & APConv.ToStr(Val))
     End Sub
 
-    Private Sub rbLfoShapSine_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoShapSine_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoShapSine.CheckedChanged
         If rbLfoShapSine.Checked Then
             apsin_puts("LFO:SHAP SINE")
             apLfoAmpl.Enabled = True
         End If
     End Sub
 
-    Private Sub rbLfoShapTri_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoShapTri_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoShapTri.CheckedChanged
         If rbLfoShapTri.Checked Then
             apsin_puts("LFO:SHAP TRI")
             apLfoAmpl.Enabled = True
         End If
     End Sub
 
-    Private Sub rbLfoShapSqu_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rbLfoShapSqu_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoShapSqu.CheckedChanged
         If rbLfoShapSqu.Checked Then
             apsin_puts("LFO:SHAP SQU")
             ' Square shape has no adjustable amplitude here.
@@ -383,7 +383,7 @@ err1:
         End If
     End Sub
 
-    Private Sub btnLfoStat_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnLfoStat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLfoStat.Click
         If btnLfoStat.Text = "OFF" Then
             ' The LFO and the internal FM/PM source are mutually exclusive.
             If isSLM(SLMEnum.FMPM_LFG) Then
@@ -401,6 +401,11 @@ err1:
             clearSLM(SLMEnum.LFO)
         End If
     End Sub
+    Private Sub btnListEditor_Click() Handles btnListEditor.Click
+        ' The list editor hides itself when closed, so the same window is shown again.
+        ListEdit.Show()
+    End Sub
+
     Private Sub btnserialsend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnserialsend.Click
         If txtserialsend.Text <> "" Then
             Dim str As String
@@ -415,7 +420,7 @@ err1:
 
 
     'global function for connecting/disconnecting to first APSIN found
-    Private Sub ToggleConnection()
+    Private Sub ToggleConnection() Handles btnConnect.Click, toolconnect.Click, toolconnect2.Click, ConnectToolStripMenuItem.Click
         If apc.connected() Then
             CloseConnection()
         Else
@@ -425,6 +430,25 @@ err1:
                 search_r()
             End If
             OpenConnectionTo(False)
+        End If
+    End Sub
+
+    Private Sub btnConnectTo_Click() Handles btnConnectTo.Click
+        OpenConnectionTo(False, tbIPAddr.Text)
+    End Sub
+
+    Private Sub lv1_SelectedIndexChanged() Handles lv1.SelectedIndexChanged, lv1.Click
+        ' search_r and GUI_Shown hold selc False while they select rows themselves.
+        If selc And lv1.SelectedItems.Count = 1 Then
+            OpenConnectionTo(False)
+        End If
+    End Sub
+
+    Private Sub ToolStripComboBox2_SelectedIndexChanged() Handles ToolStripComboBox2.SelectedIndexChanged
+        ' search_r fills the box and the list view in the same order.
+        Dim i As Integer = ToolStripComboBox2.SelectedIndex
+        If i >= 0 And i < lv1.Items.Count Then
+            lv1.Items(i).Selected = True
         End If
     End Sub
 
@@ -821,5 +845,201 @@ err1:
 
         ApplyAPSINModel()
     End Sub
+
+#Region "CW and Sweep"
+    ' Modes that a sweep cannot run beside; each of them refuses to start during a sweep as well.
+    Private Const SLMSweepConflict As SLMEnum = SLMEnum.POW1_FREQ0 Or SLMEnum.FM_EXT Or SLMEnum.PM_EXT Or SLMEnum.PULSE_INT
+
+    Private Sub Apfreq1_freqchange() Handles Apfreq1.freqchange
+        If apc.connected Then
+            apsin_puts("FREQ " & Apfreq1.getfreq(), ReplaceID.FREQ)
+        Else : connectionerror()
+        End If
+    End Sub
+
+    Private Sub Appwr1_pwrchange() Handles Appwr1.pwrchange
+        If apc.connected Then
+            ' getpwr is in tenths of a dB
+            apsin_puts("POW " & APConv.ToStr(Appwr1.getpwr() / 10), ReplaceID.POW)
+        Else : connectionerror()
+        End If
+    End Sub
+
+    Private Sub SendAlcMode(ByVal rbOn As RadioButton, ByVal rbHold As RadioButton)
+        If rbOn.Checked Then
+            apsin_puts("POW:ALC ON")
+        ElseIf rbHold.Checked Then
+            apsin_puts("POW:ALC HOLD")
+        Else
+            apsin_puts("POW:ALC OFF")
+        End If
+    End Sub
+
+    Private Sub btnsweep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsweep.Click
+        If apc.connected Then
+            If isSLM(SLMEnum.SWE_FREQ) Then
+                apsin_puts("FREQ:MODE FIX")
+                clearSLM(SLMEnum.SWE_FREQ)
+                setBtnOff(btnsweep)
+            ElseIf isnotSLM(SLMSweepConflict) Then
+                ' The settings go out before the mode, so the sweep starts with them. Times are in ms.
+                apsin_puts("FREQ:STAR " & apfstartfreq.getfreq())
+                apsin_puts("FREQ:STOP " & apfstopfreq.getfreq())
+                apsin_puts("SWE:POIN " & FrSwPo.Text)
+                apsin_puts("SWE:DWEL " & FrSwDwTi.Text & " MS")
+                If cbSweDelAuto_tbFreq.Checked Then
+                    apsin_puts("SWE:DEL " & APConv.ToStr(APSINConst.TIME_DEL_DEF * 1000) & " MS")
+                Else
+                    apsin_puts("SWE:DEL " & FrSwOffT.Text & " MS")
+                End If
+                If rblog.Checked Then
+                    apsin_puts("SWE:SPAC LOG")
+                Else
+                    apsin_puts("SWE:SPAC LIN")
+                End If
+                If FrSwRand.Checked Then
+                    apsin_puts("SWE:DIR RAND")
+                Else
+                    apsin_puts("SWE:DIR UP")
+                End If
+                If FrSwInf.Checked Then
+                    apsin_puts("SWE:COUN INF")
+                Else
+                    apsin_puts("SWE:COUN " & FrSwRep.Text)
+                End If
+                SendAlcMode(rbAlcOn_SweFreq, rbAlcHold_SweFreq)
+                apsin_puts("FREQ:MODE SWE")
+                setSLM(SLMEnum.SWE_FREQ)
+                setBtnOn(btnsweep)
+            Else
+                msgSLMResourceConflict(SweListMod And SLMSweepConflict)
+            End If
+        Else : connectionerror()
+        End If
+    End Sub
+
+    Private Sub btnpsweep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnpsweep.Click
+        If apc.connected Then
+            If isSLM(SLMEnum.SWE_POW) Then
+                apsin_puts("POW:MODE FIX")
+                clearSLM(SLMEnum.SWE_POW)
+                setBtnOff(btnpsweep)
+            ElseIf isnotSLM(SLMSweepConflict) Then
+                apsin_puts("POW:STAR " & APConv.ToStr(apPowStar.GetVal()))
+                apsin_puts("POW:STOP " & APConv.ToStr(apPowStop.GetVal()))
+                apsin_puts("SWE:POIN " & PwSwPo.Text)
+                apsin_puts("SWE:DWEL " & PwSwDwTi.Text & " MS")
+                If cbSweDelAuto_tbPow.Checked Then
+                    apsin_puts("SWE:DEL " & APConv.ToStr(APSINConst.TIME_DEL_POW_DEF * 1000) & " MS")
+                Else
+                    apsin_puts("SWE:DEL " & PwSwOfTi.Text & " MS")
+                End If
+                apsin_puts("SWE:SPAC LIN")
+                If PwSwInf.Checked Then
+                    apsin_puts("SWE:COUN INF")
+                Else
+                    apsin_puts("SWE:COUN " & PwSwRep.Text)
+                End If
+                SendAlcMode(rbAlcOn_SwePow, rbAlcHold_SwePow)
+                apsin_puts("POW:MODE SWE")
+                setSLM(SLMEnum.SWE_POW)
+                setBtnOn(btnpsweep)
+            Else
+                msgSLMResourceConflict(SweListMod And SLMSweepConflict)
+            End If
+        Else : connectionerror()
+        End If
+    End Sub
+
+    Private Sub btnLsweep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLsweep.Click
+        If apc.connected Then
+            If isSLM(SLMEnum.LIST) Then
+                apsin_puts("FREQ:MODE FIX")
+                apsin_puts("POW:MODE FIX")
+                clearSLM(SLMEnum.LIST)
+                setBtnOff(btnLsweep)
+            ElseIf isnotSLM(SLMSweepConflict Or SLMEnum.AM_INT) Then
+                If Not (cbFreqModeList.Checked Or cbPowModeList.Checked) Then
+                    MsgBox("Please select Frequency and/or Power for the list sweep.", MsgBoxStyle.Information, "List Sweep")
+                    Exit Sub
+                End If
+                If rbLsweepDown.Checked Then
+                    apsin_puts("LIST:DIR DOWN")
+                ElseIf rbLsweepRand.Checked Then
+                    apsin_puts("LIST:DIR RAND")
+                Else
+                    apsin_puts("LIST:DIR UP")
+                End If
+                If cbLSweepRepInf.Checked Then
+                    apsin_puts("LIST:COUN INF")
+                Else
+                    apsin_puts("LIST:COUN " & tbLSweepRep.Text)
+                End If
+                ' Dwell and off times come from the list, or one time for every point.
+                If cbLSweepDwelUseList.Checked Then
+                    apsin_puts("LIST:DWEL:TYPE LIST")
+                Else
+                    apsin_puts("LIST:DWEL:TYPE STEP")
+                    apsin_puts("SWE:DWEL " & TextBox5.Text & " MS")
+                End If
+                If cbLSweepDelUseList.Checked Then
+                    apsin_puts("LIST:DEL:TYPE LIST")
+                Else
+                    apsin_puts("LIST:DEL:TYPE STEP")
+                    apsin_puts("SWE:DEL " & TextBox1.Text & " MS")
+                End If
+                SendAlcMode(rbAlcOn_SweList, rbAlcHold_SweList)
+                If cbFreqModeList.Checked Then apsin_puts("FREQ:MODE LIST")
+                If cbPowModeList.Checked Then apsin_puts("POW:MODE LIST")
+                setSLM(SLMEnum.LIST)
+                setBtnOn(btnLsweep)
+            Else
+                msgSLMResourceConflict(SweListMod And (SLMSweepConflict Or SLMEnum.AM_INT))
+            End If
+        Else : connectionerror()
+        End If
+    End Sub
+
+    Private Sub btnLsweepSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLsweepSend.Click
+        If opftable.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ListEdit.ListSendFileToRam(opftable.FileName)
+        End If
+    End Sub
+
+    Private Sub FrSwInf_CheckedChanged() Handles FrSwInf.CheckedChanged
+        FrSwRep.Enabled = Not FrSwInf.Checked
+    End Sub
+
+    Private Sub PwSwInf_CheckedChanged() Handles PwSwInf.CheckedChanged
+        PwSwRep.Enabled = Not PwSwInf.Checked
+    End Sub
+
+    Private Sub cbLSweepRepInf_Click() Handles cbLSweepRepInf.Click
+        tbLSweepRep.Enabled = Not cbLSweepRepInf.Checked
+    End Sub
+
+    Private Sub cbSweDelAuto_tbFreq_CheckedChanged() Handles cbSweDelAuto_tbFreq.CheckedChanged
+        FrSwOffT.Enabled = Not cbSweDelAuto_tbFreq.Checked
+    End Sub
+
+    Private Sub cbSweDelAuto_tbPow_CheckedChanged() Handles cbSweDelAuto_tbPow.CheckedChanged
+        PwSwOfTi.Enabled = Not cbSweDelAuto_tbPow.Checked
+    End Sub
+
+    Private Sub rblinear_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rblinear.CheckedChanged, rblog.CheckedChanged
+        ' Both buttons raise this on a switch; only the one being checked sends.
+        If isSLM(SLMEnum.SWE_FREQ) And CType(sender, RadioButton).Checked Then
+            If rblog.Checked Then
+                apsin_puts("SWE:SPAC LOG")
+            Else
+                apsin_puts("SWE:SPAC LIN")
+            End If
+        End If
+    End Sub
+
+    Private Sub tblsweep_Leave() Handles tblsweep.Leave
+        ListEdit.Hide()
+    End Sub
+#End Region
 
 End Class 'APSINGui

@@ -10,19 +10,19 @@ Partial Public Class APSINGui
 
 
         If ModelALC Then
-            POW_STEP = 0.1
+            ApModelConst.POW_STEP = 0.1
             Appwr1.stepping = 0.1
             apPowStar.MinStep = 0
             apPowStop.MinStep = 0
         Else
-            POW_STEP = 0.5
+            ApModelConst.POW_STEP = 0.5
             Appwr1.stepping = 0.5
             apPowStar.MinStep = 0.5
             apPowStop.MinStep = 0.5
         End If
 
         If Model6000 Then
-            FREQ_MAX = 6.5000000000E+9
+            ApModelConst.FREQ_MAX = 6.5000000000E+9
             Apfreq1.maxfreq = 6.5000000000E+9
             apfstartfreq.maxfreq = 6.5000000000E+9
             apfstopfreq.maxfreq = 6.5000000000E+9
@@ -32,7 +32,7 @@ Partial Public Class APSINGui
             Try
                 ' If parsing a current value throws, the limits set before that point stay applied
                 ' and only a message is shown.
-                FREQ_MAX = 3400000000
+                ApModelConst.FREQ_MAX = 3400000000
                 Apfreq1.maxfreq = 3400000000
 
                 apfstartfreq.maxfreq = 3400000000
@@ -51,34 +51,34 @@ Partial Public Class APSINGui
 
 
         If GuiVersion = GUIVERSIONS.DEBUG Then
-            FREQ_MIN = 0
+            ApModelConst.FREQ_MIN = 0
         Else
-            FREQ_MIN = 9000
+            ApModelConst.FREQ_MIN = 9000
         End If
 
         ' Only the main frequency box gets the lower debug limit; the sweep start and stop boxes
         ' keep 9000 in every build.
-        Apfreq1.minfreq = FREQ_MIN
+        Apfreq1.minfreq = ApModelConst.FREQ_MIN
         apfstartfreq.minfreq = 9000
         apfstopfreq.minfreq = 9000
 
 
         If ModelPE Then
-            POW_MIN = -150
+            ApModelConst.POW_MIN = -150
         Else
-            POW_MIN = -70
+            ApModelConst.POW_MIN = -70
         End If
 
         ' Appwr1 takes its limits scaled by ten, e.g. POW_MIN -70 becomes -700 and POW_MAX 25
         ' becomes 250; the sweep boxes take unscaled values.
-        Appwr1.minpwr = POW_MIN * 10
-        apPowStar.MinVal = POW_MIN
-        apPowStop.MinVal = POW_MIN
+        Appwr1.minpwr = ApModelConst.POW_MIN * 10
+        apPowStar.MinVal = ApModelConst.POW_MIN
+        apPowStop.MinVal = ApModelConst.POW_MIN
 
-        POW_MAX = 25
-        Appwr1.maxpwr = POW_MAX * 10
-        apPowStar.MaxVal = POW_MAX
-        apPowStop.MaxVal = POW_MAX
+        ApModelConst.POW_MAX = 25
+        Appwr1.maxpwr = ApModelConst.POW_MAX * 10
+        apPowStar.MaxVal = ApModelConst.POW_MAX
+        apPowStop.MaxVal = ApModelConst.POW_MAX
 
         gbLfoSour.Enabled = ModelLFO
         gbLfoLfg.Enabled = ModelLFO
@@ -94,16 +94,16 @@ Partial Public Class APSINGui
         End If
 
 
-        DWEL_DEL_MIN = 0.001
-        DWEL_MAX = 60
-        DEL_MAX = 60
-        DWEL_MIN = 0.00005
-        DEL_MIN = 0
+        ApModelConst.DWEL_DEL_MIN = 0.001
+        ApModelConst.DWEL_MAX = 60
+        ApModelConst.DEL_MAX = 60
+        ApModelConst.DWEL_MIN = 0.00005
+        ApModelConst.DEL_MIN = 0
 
     End Sub
 
 
-    Private Sub other_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub other_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Settings are saved first, then the connection is closed, and apc is disposed last, after
         ' nothing else uses it.
@@ -114,7 +114,7 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub other_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub other_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F2 Then OpenConnectionTo(False, Nothing)
         If e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
@@ -135,7 +135,53 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Public Sub search_r()
+    Private Sub ExitToolStripMenuItem2_Click() Handles ExitToolStripMenuItem2.Click, Toolexit.Click
+        ' other_FormClosing saves the settings and disconnects.
+        Close()
+    End Sub
+
+    Private Sub HelpToolStripMenuItem_Click() Handles HelpToolStripMenuItem.Click
+        Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem1_Click() Handles AboutToolStripMenuItem1.Click
+        aboutwin = New about
+        If GuiSupplier <> "" Then aboutwin.SetGuiSupplier(GuiSupplier)
+        If apc.connected Then
+            aboutwin.Show(con.id, con.SN, con.version)
+        Else
+            aboutwin.Show()
+        End If
+    End Sub
+
+    Private Sub AutoconnectToolStripMenuItem_Click() Handles AutoconnectToolStripMenuItem.Click
+        AutoconnectToolStripMenuItem.Checked = Not AutoconnectToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub ToolTipHelpToolStripMenuItem_Click() Handles ToolTipHelpToolStripMenuItem.Click
+        ToolTipHelpToolStripMenuItem.Checked = Not ToolTipHelpToolStripMenuItem.Checked
+        ToolTip1.Active = ToolTipHelpToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub StandardToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles StandardToolStripMenuItem.Click, StandardToolStripMenuItem1.Click
+        ' The context menu and the View menu show the same state, as loadconfig sets it.
+        Standard.Visible = Not CType(sender, ToolStripMenuItem).Checked
+        StandardToolStripMenuItem.Checked = Standard.Visible
+        StandardToolStripMenuItem1.Checked = Standard.Visible
+    End Sub
+
+    Private Sub NetworkToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NetworkToolStripMenuItem.Click, NetworkToolStripMenuItem1.Click
+        networktool.Visible = Not CType(sender, ToolStripMenuItem).Checked
+        NetworkToolStripMenuItem.Checked = networktool.Visible
+        NetworkToolStripMenuItem1.Checked = networktool.Visible
+    End Sub
+
+    Private Sub status_text_TextChanged() Handles status_text.TextChanged, txtRecv1.TextChanged
+        ' Keeps the status text right-aligned, with the margin GUI_Shown sets.
+        status_text.Margin = New Padding(Me.Width - txtRecv1.Width - status_text.Width - 20, 3, 0, 2)
+    End Sub
+
+    Public Sub search_r() Handles btnfind.Click, toolfind.Click
 
 
         ' selc stays False while the list is rebuilt and is set back to True only when the search
@@ -156,7 +202,7 @@ Partial Public Class APSINGui
         btnfind.Text = "Searching..."
         btnfind.Enabled = False
 
-        Dim ret As Integer = apsin_find_AP(temp_buf, 800, temp_buf.Length, temp_nrout, 1)
+        Dim ret As Integer = APSINcomm.apsin_find_AP(temp_buf, 800, temp_buf.Length, temp_nrout, 1)
 
 
         If ret = 0 Then
@@ -289,13 +335,13 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub me_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub me_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
         ' Keeps the busy window at a fixed offset of 200, 150 from the form's top-left corner.
         busyWin.SetDesktopLocation(DesktopLocation.X + 200, DesktopLocation.Y + 150)
     End Sub
 
 
-    Private Sub other_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub other_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         busyWin.setDisableObject(tabs)
 
 
@@ -341,7 +387,7 @@ Partial Public Class APSINGui
         GUI_Shown(Nothing, Nothing)
     End Sub
 
-    Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' other_Load calls this directly after Show; the flag keeps the search and auto-connect
         ' from running a second time if the Shown event also fires.
         If Not WasValidatedOnce Then
@@ -417,7 +463,7 @@ Partial Public Class APSINGui
         Return -1
     End Function
 
-    Private Sub netconfig()
+    Private Sub netconfig() Handles btnnetconf.Click, toolnetconf.Click, ToolStripButton7.Click, NetworkSettingsToolStripMenuItem.Click
 
         If apc.connected() Then
             ethc.Show(Me)
@@ -431,7 +477,7 @@ Partial Public Class APSINGui
         txtRecv1.Text = "No Connection..."
     End Sub
 
-    Private Sub refchanged()
+    Private Sub refchanged() Handles chbref.CheckedChanged
         ' Reverting the checkbox below raises this handler again; the flag makes that second call
         ' return at once and clear itself.
         If autoref Then
@@ -473,7 +519,7 @@ Partial Public Class APSINGui
     End Sub
 
  
-    Private Sub reset()
+    Private Sub reset() Handles resettool.Click, ResetSystemToolStripMenuItem.Click, btnreset.Click
 
         ' When no unit is connected this does nothing, with no error message.
         If apc.connected Then
@@ -499,7 +545,7 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub RestartSub()
+    Private Sub RestartSub() Handles restarttool.Click
 
         If apc.connected Then
             Dim Result As MsgBoxResult
@@ -516,7 +562,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub rfonoff()
+    Private Sub rfonoff() Handles btnrfonoff.Click, btnRFOnOff1.Click, btnRFOnOff2.Click, btnRFOnOff3.Click, btnRFOnOff4.Click, btnRFOnOff5.Click, RFOnToolStripMenuItem.Click
         If apc.connected Then
             ' The button label is the only record of the output state: "RF OFF" means output is
             ' off, so ON is sent.
@@ -530,7 +576,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub adread()
+    Private Sub adread() Handles ADReadToolStripMenuItem.Click, btnadread.Click
         If apc.connected Then
             Dim i As Integer = apc.AJob(New ASSEMBLE_COMMAND("", "", 0, 0, 13, 1, Nothing))
             MsgBox(i.ToString)
@@ -542,7 +588,7 @@ Partial Public Class APSINGui
 
     End Sub
 
-    Private Sub ddswrite()
+    Private Sub ddswrite() Handles DDSWriteToolStripMenuItem.Click, btnddswrite.Click
         If apc.connected Then
             dds.Show()
         Else
@@ -550,7 +596,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub reffq()
+    Private Sub reffq() Handles apfref.freqchange
         If apc.connected Then
             Dim s As String = apfref.getfreq()
             Dim i As Integer = StrToI32(s)
@@ -570,7 +616,10 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Delegate Sub sendcal1(ByVal id As Integer, ByVal i As Integer)
+    Private Sub btnsndcal_Click() Handles SendCalibrationFileToolStripMenuItem.Click, btnsndcal.Click
+        sendcal(0)
+    End Sub
+
     Private Sub sendcal(ByVal id As Integer, Optional ByVal i As Integer = 0)
 
         ' Called from the worker thread with id 1; the call is marshalled to the UI thread before
@@ -633,7 +682,10 @@ Partial Public Class APSINGui
         End Try
     End Sub
 
-    Private Delegate Sub recvcal1(ByVal id As Integer, ByVal i As Integer)
+    Private Sub btnrdcal_Click() Handles ReceiveCalibrationFileToolStripMenuItem.Click, btnrdcal.Click
+        recvcal(0)
+    End Sub
+
     Private Sub recvcal(ByVal id As Integer, Optional ByVal i As Integer = 0)
         If Me.InvokeRequired Then
             Dim Caller As New recvcal1(AddressOf recvcal)
@@ -852,7 +904,7 @@ Partial Public Class APSINGui
     End Function
 
 
-    Private Sub saveform()
+    Private Sub saveform() Handles toolsave.Click
 
 
         writereg("tool", "tooltip", ToolTipHelpToolStripMenuItem.Checked)

@@ -170,7 +170,7 @@ Partial Public Class APSINGui
             MsgBox("Error while reading stored settings. Errorcode: " + ex.ToString, MsgBoxStyle.Critical, "Error")
         End Try
     End Sub
-    Private Sub exportconf()
+    Private Sub exportconf() Handles ExportConfigToolStripMenuItem.Click
         Dim filename As String
         ' The form state is saved first so that the exported key holds the current settings.
         saveform()
@@ -185,7 +185,10 @@ Partial Public Class APSINGui
             Shell(filename, AppWinStyle.Hide)
         End If
     End Sub
-    Delegate Sub impconf(ByVal id As Integer)
+    Private Sub ImportConfigToolStripMenuItem_Click() Handles ImportConfigToolStripMenuItem.Click
+        importconf(0)
+    End Sub
+
     Private Sub importconf(ByVal id As Integer)
         ' Invoke runs synchronously on the UI thread, so the caller waits until the dialog or the
         ' reload has finished. An id of 0 asks for a file, and an id of 1 reloads the settings
@@ -230,7 +233,6 @@ Partial Public Class APSINGui
 #End Region
 
 #Region "read Temperature"
-    Delegate Sub readtempd(ByVal id As Integer, ByVal temp As Double)
     Private Sub readtemp(ByVal id As Integer, Optional ByVal temp As Double = 0)
         Try
             If Me.InvokeRequired Then
@@ -268,7 +270,7 @@ Partial Public Class APSINGui
 #End Region
 
 #Region "firmware"
-    Private Sub btnFWPackage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFWPackage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFWPackage.Click
         Dim dlgOpen As New OpenFileDialog
         Dim dlgSave As New SaveFileDialog
 
@@ -350,7 +352,7 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub btnRcmFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnRcmFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRcmFwUpload.Click
         Dim fdlg As New OpenFileDialog
         Dim fwc As fwc
         Dim rcmfw As RCMFWUPLOAD
@@ -366,7 +368,7 @@ Partial Public Class APSINGui
             apc.AJob(rcmfw)
         End If
     End Sub
-    Private Sub btnAvrFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnAvrFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAvrFwUpload.Click
         Dim fdlg As New OpenFileDialog
         Dim fwc As fwc
         Dim avrfw As AVRFWUPLOAD
@@ -520,7 +522,7 @@ Partial Public Class APSINGui
 #End Region
 
 #Region "Event Handler"
-    Private Sub handleRFOnOff(ByVal evRFState As Boolean)
+    Private Sub handleRFOnOff(ByVal evRFState As Boolean) Handles apsinpoll.evRFOnOff
         ' All six RF buttons and rfbool are kept in step, so every tab shows the same RF state.
         If Not evRFState Then
             btnrfonoff.Text = "RF OFF"
@@ -552,14 +554,14 @@ Partial Public Class APSINGui
             rfbool = True
         End If
     End Sub
-    Private Sub handleQuesPow(ByVal QuesPow As Boolean)
+    Private Sub handleQuesPow(ByVal QuesPow As Boolean) Handles apsinpoll.evQuesPow
         If QuesPow Then
             lblQuesPow.Text = "UNLEVELED"
         Else
             lblQuesPow.Text = ""
         End If
     End Sub
-    Private Sub handleQuesModCond(ByVal QuesModCond As Integer)
+    Private Sub handleQuesModCond(ByVal QuesModCond As Integer) Handles apsinpoll.evQuesModCond
         ' Each modulation has a pair of bits: FM uses &H1/&H2, PM uses &H4/&H8 and AM uses
         ' &H10/&H20. If both bits of a pair are set, only the first, "too high" message is shown.
         If (QuesModCond And &H1) Then
@@ -584,7 +586,7 @@ Partial Public Class APSINGui
             lblQuesModAm.Text = ""
         End If
     End Sub
-    Private Sub handleRefLock(ByVal evRefState As Boolean)
+    Private Sub handleRefLock(ByVal evRefState As Boolean) Handles apsinpoll.evRefLock
         If evRefState Then
             pblock.Image = My.Resources.Rectangle_Green
             lbllock.Text = "Locked"
@@ -594,18 +596,18 @@ Partial Public Class APSINGui
         End If
     End Sub
 
-    Private Sub handleRefFreq(ByVal RefFreq As Integer, ByVal RefSour As Boolean)
+    Private Sub handleRefFreq(ByVal RefFreq As Integer, ByVal RefSour As Boolean) Handles apsinpoll.evRefFreq
         apfref.setf(APConv.ToStr(RefFreq), True)
         ' chbref is updated before refchanged runs, so refchanged sees the new source.
         chbref.Checked = RefSour
 
         refchanged()
     End Sub
-    Private Sub handleFreq(ByVal evFreq As String)
+    Private Sub handleFreq(ByVal evFreq As String) Handles apsinpoll.evFreq
         Freq = evFreq
         Apfreq1.setf(evFreq, True)
     End Sub
-    Private Sub handlePow(ByVal evPow As Double)
+    Private Sub handlePow(ByVal evPow As Double) Handles apsinpoll.evPow
         Dim tmp As Integer
         Pow = evPow
         Try
@@ -621,7 +623,7 @@ Partial Public Class APSINGui
             Appwr1.setpwr(tmp, True)
         End If
     End Sub
-    Private Sub handleADCVal(ByVal ADCVal As Integer)
+    Private Sub handleADCVal(ByVal ADCVal As Integer) Handles apsinpoll.evADCVal
         Dim voltage As Double
         If ADCVal < 0 Then ADCVal = 0
         ' The reading is clamped to 0..16383 and scaled so that 16383 is 5 V. For example, 8192
@@ -632,7 +634,7 @@ Partial Public Class APSINGui
         lblADCVal.Text = voltage.ToString("0.0000") & " V"
     End Sub
 
-    Private Sub handleSystErr(ByVal SystErr() As String)
+    Private Sub handleSystErr(ByVal SystErr() As String) Handles apsinpoll.evSystErr
         Dim errormsg As String = ""
         Dim i As String
 

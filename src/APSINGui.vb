@@ -441,6 +441,8 @@ Partial Public Class APSINGui
     Private autocalwin As autocal
 
     Public sweepwin As sweeptbl
+    'Progress window of the firmware uploads
+    Public upfww As sweeptbl
 
     'Instance of form related to file transfer to the data card
     Dim frd As fread
@@ -497,6 +499,11 @@ Partial Public Class APSINGui
     ''' it is read.
     ''' </summary>
     Public DebugVersion As Boolean     'Set true for special gui release
+    'Release, supplier and polling switch, read from the program's config file (appSettings)
+    Public GuiVersion As GUIVERSIONS = CType([Enum].Parse(GetType(GUIVERSIONS), If(System.Configuration.ConfigurationManager.AppSettings("GuiVersion"), "STANDARD"), True), GUIVERSIONS)
+    Public Shared GuiSupplier As String = If(System.Configuration.ConfigurationManager.AppSettings("GuiSupplier"), "")
+    Public Shared GuiSupplierTitle As String
+    Public DebugInhibitPoll As Boolean = APConv.StrToB(If(System.Configuration.ConfigurationManager.AppSettings("DebugInhibitPoll"), "False"))
     'Defines a sendpulmdata timer
     Dim PulmSendTimer As System.Windows.Forms.Timer
     Dim autoref As Boolean
@@ -518,9 +525,27 @@ Partial Public Class APSINGui
     ''' handler from the old object to the new one. Setting the field to Nothing detaches them all.
     ''' A handler attached with AddHandler does not follow a reassignment.
     ''' </summary>
-    Dim WithEvents apc As APSINcomm
-    Dim WithEvents apsinpoll As APSINpoll
+    Friend WithEvents apc As APSINcomm
+    Friend WithEvents apsinpoll As APSINpoll
 #End Region
+
+    Public Sub New()
+        ' The busy window must exist before the form can raise LocationChanged, and apc before
+        ' the designer's settings raise handlers that send.
+        busyWin = New APSINBusyWin
+        apc = New APSINcomm(Me)
+        apsinpoll = New APSINpoll(apc)
+        InitializeComponent()
+
+        ' Device lists that search_r fills
+        ReDim ip(127), mac(127), mask(127), gate(127), id(127), dhcp(127), SN(127), version(127)
+
+        ethc = New ethconf
+        sweepwin = New sweeptbl
+        upfww = New sweeptbl
+        fsd = New fsend
+        frd = New fread
+    End Sub
 
     Private ProgressObj As Progress
     Private apFmPmCal As APSINFMPMCAL

@@ -33,12 +33,14 @@ End Enum
 Public Enum ReplaceID
     NONE = 0
     ''' <summary>
-    ''' Later members number 1 to 5 implicitly; inserting one shifts the rest.
+    ''' Later members number 1 to 7 implicitly; inserting one shifts the rest.
     ''' </summary>
     PULM_INT_WIDT
     PULM_INT_PER
     FREQ
     POW
     AM_DEPT
+    PHAS_PHAS
+    MSERIAL_NO
 End Enum
 #End Region

@@ -1,0 +1,314 @@
+Imports System.Collections.Concurrent
+Imports System.Configuration
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program as its start does (the application framework's entry point, which shows the
+''' main form's default instance) on one UI thread of its own, and carries the tests' steps onto
+''' that thread. Message boxes and file dialogs are answered from the UI thread by a timer.
+''' </summary>
+Public Module Ui
+    Public Const WAIT_MS As Integer = 15000
+
+    Public Form As Global.APSINGui.APSINGui
+    Public Release As String = ""
+    Private UiThread As Thread
+
+    ' Every message box text shown so far, and the answers the next boxes get
+    Public ReadOnly Messages As New ConcurrentQueue(Of String)
+    Public ReadOnly Answers As New ConcurrentQueue(Of DialogResult)
+    ' What the next file dialogs get: a path, or Nothing for Cancel
+    Public ReadOnly Files As New ConcurrentQueue(Of String)
+
+    Sub New()
+        ' The program keeps its settings in the registry: a fresh one for the run
+        Dim reg As String = Path.Combine(Path.GetTempPath(), "apsin-test-registry-" & Process.GetCurrentProcess().Id)
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", reg)
+        Environment.SetEnvironmentVariable("PATH", Path.Combine(RepoDir(), "stubs", "regedit", "bin", "Debug", "net48") & ":" & Environment.GetEnvironmentVariable("PATH"))
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopProgram()
+    End Sub
+
+    Public Function RepoDir() As String
+        Dim d As String = Path.GetDirectoryName(GetType(Ui).Assembly.Location)
+        While Not Directory.Exists(Path.Combine(d, "stubs"))
+            d = Path.GetDirectoryName(d)
+        End While
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' Starts the program in the given release (GuiVersion in the config file), with the device
+    ''' stand-in running. A program already running in that release is kept.
+    ''' </summary>
+    Public Sub Start(Optional ByVal rel As String = "STANDARD")
+        Device.EnsureRunning()
+        If Form IsNot Nothing AndAlso Release = rel AndAlso Not Eval(Function() Form.IsDisposed) Then Return
+        StopProgram()
+        Dim file As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+        Dim cfg As Configuration = ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {.ExeConfigFilename = file}, ConfigurationUserLevel.None)
+        cfg.AppSettings.Settings.Remove("GuiVersion")
+        cfg.AppSettings.Settings.Add("GuiVersion", rel)
+        cfg.Save()
+        ConfigurationManager.RefreshSection("appSettings")
+        Release = rel
+        Form = Nothing
+        UiThread = New Thread(AddressOf UiMain)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Form Is Nothing And sw.ElapsedMilliseconds < WAIT_MS
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If TypeOf f Is Global.APSINGui.APSINGui Then Form = CType(f, Global.APSINGui.APSINGui)
+            Next
+            Thread.Sleep(50)
+        End While
+        Assert.True(Form IsNot Nothing, "the main window did not open")
+        WaitFor(Function() Form.Visible And Form.IsHandleCreated, "main window shown")
+    End Sub
+
+    Public Sub StopProgram()
+        If Form IsNot Nothing AndAlso UiThread.IsAlive Then
+            Try
+                Form.BeginInvoke(New MethodInvoker(AddressOf Form.Close))
+            Catch
+            End Try
+            UiThread.Join(WAIT_MS)
+        End If
+        Form = Nothing
+    End Sub
+
+    Private Sub UiMain()
+        Dim watch As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler watch.Tick, AddressOf AnswerDialogs
+        watch.Start()
+        Try
+            GetType(Global.APSINGui.APSINGui).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
+        Catch ex As Exception
+            Console.WriteLine("program ended: " & ex.ToString())
+        End Try
+        watch.Stop()
+    End Sub
+
+    Private Function Member(ByVal obj As Object, ByVal name As String) As Object
+        Dim t As Type = obj.GetType()
+        While t IsNot Nothing
+            Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+            If f IsNot Nothing Then Return f.GetValue(obj)
+            t = t.BaseType
+        End While
+        Return Nothing
+    End Function
+
+    Private Sub Invoke(ByVal obj As Object, ByVal name As String)
+        obj.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(obj, New Object() {Nothing, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Answers the open message boxes and file dialogs, as a user would.
+    ''' </summary>
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Visible Or f.IsDisposed Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                If f.DialogResult <> DialogResult.None Then Continue For
+                Messages.Enqueue(CStr(Member(f, "msgbox_text")))
+                Dim r As DialogResult
+                If Not Answers.TryDequeue(r) Then
+                    Select Case CType(Member(f, "msgbox_buttons"), MessageBoxButtons)
+                        Case MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel
+                            r = DialogResult.Yes
+                        Case Else
+                            r = DialogResult.OK
+                    End Select
+                End If
+                f.DialogResult = r
+            ElseIf f.GetType().Name = "DialogForm" Then
+                Dim dlg As Object = Member(f, "owner")
+                If TypeOf dlg Is FileDialog Then
+                    Dim name As String = Nothing
+                    Files.TryDequeue(name)
+                    If name Is Nothing Then
+                        Invoke(dlg, "OnClickCancelButton")
+                    Else
+                        CType(Member(dlg, "fileNameComboBox"), ComboBox).Text = name
+                        Invoke(dlg, "OnClickOpenSaveButton")
+                    End If
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a step on the UI thread and waits, bounded, for it to end.
+    ''' </summary>
+    Public Sub Run(ByVal action As Action)
+        Eval(Function()
+                 action()
+                 Return True
+             End Function)
+    End Sub
+
+    Public Function Eval(Of T)(ByVal fn As Func(Of T)) As T
+        Dim result As T
+        Dim err As Exception = Nothing
+        Dim ar As IAsyncResult = Form.BeginInvoke(New MethodInvoker(Sub()
+                                                                        Try
+                                                                            result = fn()
+                                                                        Catch ex As Exception
+                                                                            err = ex
+                                                                        End Try
+                                                                    End Sub))
+        Assert.True(ar.AsyncWaitHandle.WaitOne(WAIT_MS), "the UI thread did not answer")
+        If err IsNot Nothing Then Throw New Exception("step failed on the UI thread", err)
+        Return result
+    End Function
+
+    Public Sub WaitFor(ByVal cond As Func(Of Boolean), ByVal what As String, Optional ByVal ms As Integer = WAIT_MS)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not Eval(cond)
+            If sw.ElapsedMilliseconds > ms Then Assert.True(False, "timed out waiting for: " & what & "; messages: " & String.Join(" | ", Messages))
+            Thread.Sleep(50)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Waits for a message box whose text holds the given text, and takes the boxes seen so far.
+    ''' </summary>
+    Public Function ExpectMessage(ByVal part As String) As String
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < WAIT_MS
+            Dim m As String = Messages.FirstOrDefault(Function(x) x IsNot Nothing AndAlso x.Contains(part))
+            If m IsNot Nothing Then
+                ClearMessages()
+                Return m
+            End If
+            Thread.Sleep(50)
+        End While
+        Assert.True(False, "no message box with: " & part & "; messages: " & String.Join(" | ", Messages))
+        Return Nothing
+    End Function
+
+    Public Sub ClearMessages()
+        Dim m As String = Nothing
+        While Messages.TryDequeue(m)
+        End While
+    End Sub
+
+    Public Sub Click(ByVal b As IButtonControl)
+        Run(Sub() b.PerformClick())
+    End Sub
+
+    Public Sub Click(ByVal item As ToolStripItem)
+        Run(Sub() item.PerformClick())
+    End Sub
+
+    ''' <summary>
+    ''' Types text into a value control of the control library and presses Enter.
+    ''' </summary>
+    Public Sub Type(ByVal c As Control, ByVal text As String)
+        Run(Sub()
+                Dim box As TextBox = If(TypeOf c Is TextBox, CType(c, TextBox), c.Controls.OfType(Of TextBox)().First())
+                box.Text = text
+                box.GetType().GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, New Object() {New KeyEventArgs(Keys.Enter)})
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Connects to the device stand-in through Connect to... with its address.
+    ''' </summary>
+    Public Sub Connect()
+        If Eval(Function() Form.apc.connected()) Then Return
+        Run(Sub() Form.tbIPAddr.Text = "127.0.0.1")
+        Click(Form.btnConnectTo)
+        WaitFor(Function() Form.apc.connected() And Form.btnrfonoff.Text.StartsWith("RF"), "connected")
+    End Sub
+
+    Public Sub Disconnect()
+        If Eval(Function() Form.apc.connected()) Then Click(Form.btnConnect)
+        WaitFor(Function() Not Form.apc.connected(), "disconnected")
+    End Sub
+End Module
+
+''' <summary>
+''' The instrument stand-in, started by the tests on 127.0.0.1. Its output lists each command
+''' it received.
+''' </summary>
+Public Module Device
+    Private Proc As Process
+    Public ReadOnly Lines As New ConcurrentQueue(Of String)
+
+    Public Sub EnsureRunning()
+        If Proc IsNot Nothing AndAlso Not Proc.HasExited Then Return
+        Start()
+    End Sub
+
+    Public Sub Start(Optional ByVal args As String = "")
+        StopDevice()
+        ' A stand-in left over from an interrupted run would hold port 18
+        Process.Start("pkill", "-f APSINDevice.exe").WaitForExit(WAIT_MS)
+        Dim exe As String = Path.Combine(RepoDir(), "stubs", "APSINDevice", "bin", "Debug", "net48", "APSINDevice.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Proc = Process.Start(psi)
+        AddHandler Proc.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Enqueue(e.Data)
+        Proc.BeginOutputReadLine()
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do
+            Try
+                Using c As New TcpClient("127.0.0.1", 18)
+                End Using
+                Exit Do
+            Catch
+                Assert.True(sw.ElapsedMilliseconds < WAIT_MS, "the device stand-in did not start")
+                Thread.Sleep(100)
+            End Try
+        Loop
+    End Sub
+
+    Public Sub StopDevice()
+        If Proc IsNot Nothing AndAlso Not Proc.HasExited Then
+            Proc.Kill()
+            Proc.WaitForExit(WAIT_MS)
+        End If
+        Proc = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Asks the device for a value over a connection of the test's own.
+    ''' </summary>
+    Public Function Query(ByVal cmd As String) As String
+        Using c As New TcpClient("127.0.0.1", 18)
+            c.ReceiveTimeout = WAIT_MS
+            Dim s As NetworkStream = c.GetStream()
+            Dim b() As Byte = System.Text.Encoding.ASCII.GetBytes(cmd & vbLf)
+            s.Write(b, 0, b.Length)
+            Dim r As New StreamReader(s)
+            Return r.ReadLine().Trim()
+        End Using
+    End Function
+
+    Public Sub ClearLines()
+        Dim l As String = Nothing
+        While Lines.TryDequeue(l)
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Waits for the device to receive a command line that starts with the given text.
+    ''' </summary>
+    Public Function ExpectLine(ByVal start As String) As String
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < WAIT_MS
+            Dim l As String = Lines.FirstOrDefault(Function(x) x.StartsWith(start))
+            If l IsNot Nothing Then Return l
+            Thread.Sleep(50)
+        End While
+        Assert.True(False, "the device did not receive: " & start)
+        Return Nothing
+    End Function
+End Module
