@@ -14,6 +14,8 @@ Imports System.Threading
 ''' </summary>
 Public Module Ui
     Public Const WAIT_MS As Integer = 15000
+    ' The stand-in's address: 127.0.0.1, or another loopback address so that runs can go side by side
+    Public ReadOnly Address As String = If(Environment.GetEnvironmentVariable("APSIN_TEST_ADDRESS"), "127.0.0.1")
 
     Public Form As Global.APSINGui.APSINGui
     Public Release As String = ""
@@ -29,6 +31,7 @@ Public Module Ui
         ' The program keeps its settings in the registry: a fresh one for the run
         Dim reg As String = Path.Combine(Path.GetTempPath(), "apsin-test-registry-" & Process.GetCurrentProcess().Id)
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", reg)
+        Environment.SetEnvironmentVariable("APSIN_DISCOVERY_HOSTS", Address)
         Environment.SetEnvironmentVariable("PATH", Path.Combine(RepoDir(), "stubs", "regedit", "bin", "Debug", "net48") & ":" & Environment.GetEnvironmentVariable("PATH"))
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopProgram()
     End Sub
@@ -47,7 +50,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Start(Optional ByVal rel As String = "STANDARD")
         Device.EnsureRunning()
-        If Form IsNot Nothing AndAlso Release = rel AndAlso Not Eval(Function() Form.IsDisposed) Then Return
+        If Form IsNot Nothing AndAlso Release = rel AndAlso Not Form.IsDisposed Then Return
         StopProgram()
         Dim file As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
         Dim cfg As Configuration = ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {.ExeConfigFilename = file}, ConfigurationUserLevel.None)
@@ -72,8 +75,17 @@ Public Module Ui
         WaitFor(Function() Form.Visible And Form.IsHandleCreated, "main window shown")
     End Sub
 
+    ''' <summary>
+    ''' Waits, bounded, for the program's UI thread to end (after its main window closed).
+    ''' </summary>
+    Public Function UiThreadEnds() As Boolean
+        Return UiThread.Join(WAIT_MS)
+    End Function
+
     Public Sub StopProgram()
-        If Form IsNot Nothing AndAlso UiThread.IsAlive Then
+
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed AndAlso UiThread.IsAlive Then
+
             Try
                 Form.BeginInvoke(New MethodInvoker(AddressOf Form.Close))
             Catch
@@ -106,8 +118,13 @@ Public Module Ui
     End Function
 
     Private Sub Invoke(ByVal obj As Object, ByVal name As String)
-        obj.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(obj, New Object() {Nothing, EventArgs.Empty})
+        Dim t As Type = obj.GetType()
+        While t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic) Is Nothing
+            t = t.BaseType
+        End While
+        t.GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(obj, New Object() {Nothing, EventArgs.Empty})
     End Sub
+
 
     ''' <summary>
     ''' Answers the open message boxes and file dialogs, as a user would.
@@ -200,9 +217,24 @@ Public Module Ui
         End While
     End Sub
 
+    ''' <summary>
+    ''' Brings the tab pages that hold a control to the front, as a user does before using it.
+    ''' </summary>
+    Public Sub ShowPage(ByVal c As Control)
+        Run(Sub()
+                Dim p As Control = c
+                While p IsNot Nothing
+                    If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+                    p = p.Parent
+                End While
+            End Sub)
+    End Sub
+
     Public Sub Click(ByVal b As IButtonControl)
+        ShowPage(CType(b, Control))
         Run(Sub() b.PerformClick())
     End Sub
+
 
     Public Sub Click(ByVal item As ToolStripItem)
         Run(Sub() item.PerformClick())
@@ -212,6 +244,7 @@ Public Module Ui
     ''' Types text into a value control of the control library and presses Enter.
     ''' </summary>
     Public Sub Type(ByVal c As Control, ByVal text As String)
+        ShowPage(c)
         Run(Sub()
                 Dim box As TextBox = If(TypeOf c Is TextBox, CType(c, TextBox), c.Controls.OfType(Of TextBox)().First())
                 box.Text = text
@@ -224,9 +257,12 @@ Public Module Ui
     ''' </summary>
     Public Sub Connect()
         If Eval(Function() Form.apc.connected()) Then Return
-        Run(Sub() Form.tbIPAddr.Text = "127.0.0.1")
+        Run(Sub() Form.tbIPAddr.Text = Address)
+        Device.ClearLines()
         Click(Form.btnConnectTo)
-        WaitFor(Function() Form.apc.connected() And Form.btnrfonoff.Text.StartsWith("RF"), "connected")
+        WaitFor(Function() Form.apc.connected(), "connected")
+        ' The defaults have gone out once polling has begun
+        Device.ExpectLine("OUTP:STAT?")
     End Sub
 
     Public Sub Disconnect()
@@ -251,16 +287,16 @@ Public Module Device
     Public Sub Start(Optional ByVal args As String = "")
         StopDevice()
         ' A stand-in left over from an interrupted run would hold port 18
-        Process.Start("pkill", "-f APSINDevice.exe").WaitForExit(WAIT_MS)
+        Process.Start("pkill", "-f ""APSINDevice.exe --address " & Address & """").WaitForExit(WAIT_MS)
         Dim exe As String = Path.Combine(RepoDir(), "stubs", "APSINDevice", "bin", "Debug", "net48", "APSINDevice.exe")
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ --address " & Address & " " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Proc = Process.Start(psi)
         AddHandler Proc.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Enqueue(e.Data)
         Proc.BeginOutputReadLine()
         Dim sw As Stopwatch = Stopwatch.StartNew()
         Do
             Try
-                Using c As New TcpClient("127.0.0.1", 18)
+                Using c As New TcpClient(Address, 18)
                 End Using
                 Exit Do
             Catch
@@ -282,7 +318,7 @@ Public Module Device
     ''' Asks the device for a value over a connection of the test's own.
     ''' </summary>
     Public Function Query(ByVal cmd As String) As String
-        Using c As New TcpClient("127.0.0.1", 18)
+        Using c As New TcpClient(Address, 18)
             c.ReceiveTimeout = WAIT_MS
             Dim s As NetworkStream = c.GetStream()
             Dim b() As Byte = System.Text.Encoding.ASCII.GetBytes(cmd & vbLf)
