@@ -236,7 +236,16 @@ Public Module Ui
     End Sub
 
 
+    ''' <summary>
+    ''' Clicks a check box: it toggles and raises Click, as under the mouse.
+    ''' </summary>
+    Public Sub Click(ByVal box As CheckBox)
+        ShowPage(box)
+        Run(Sub() GetType(CheckBox).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, New Object() {EventArgs.Empty}))
+    End Sub
+
     Public Sub Click(ByVal item As ToolStripItem)
+
         Run(Sub() item.PerformClick())
     End Sub
 
