@@ -50,6 +50,20 @@ Public Class ConnectionTests
     End Sub
 
     <Fact>
+    Public Sub F2ConnectsTheSelectedDevice()
+        Ui.Start()
+        Ui.Disconnect()
+        Click(Form.btnfind)
+        WaitFor(Function() Form.lv1.Items.Count = 1, "device listed")
+        Run(Sub() Form.lv1.Items(0).Selected = True)
+        WaitFor(Function() Form.apc.connected(), "connected through the list")
+        Click(Form.btnConnect)
+        WaitFor(Function() Not Form.apc.connected(), "disconnected")
+        Run(Sub() Form.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, New Object() {New KeyEventArgs(Keys.F2)}))
+        WaitFor(Function() Form.apc.connected(), "connected with F2")
+    End Sub
+
+    <Fact>
     Public Sub DisconnectFromTheToolbarShowsDisconnected()
         Ui.Start()
         Ui.Connect()

@@ -52,12 +52,15 @@ Public Module Ui
         Device.EnsureRunning()
         If Form IsNot Nothing AndAlso Release = rel AndAlso Not Form.IsDisposed Then Return
         StopProgram()
-        Dim file As String = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
-        Dim cfg As Configuration = ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {.ExeConfigFilename = file}, ConfigurationUserLevel.None)
+        ' The release is set in the appSettings of the loaded config file, where the program
+        ' reads it (Mono's RefreshSection does not re-read a changed file).
+        Dim sys As Object = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim cfg As Configuration = CType(sys.GetType().GetProperty("Configuration", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(sys), Configuration)
         cfg.AppSettings.Settings.Remove("GuiVersion")
         cfg.AppSettings.Settings.Add("GuiVersion", rel)
-        cfg.Save()
-        ConfigurationManager.RefreshSection("appSettings")
+
+
+
         Release = rel
         Form = Nothing
         UiThread = New Thread(AddressOf UiMain)
