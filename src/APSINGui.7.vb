@@ -170,7 +170,7 @@ Partial Public Class APSINGui
                 ' Any other active mode blocks internal pulse. The conflict message then lists
                 ' every active flag except LFO.
                 If isnotSLM(SLMEnum.ALLEXCEPTPULM Or SLMEnum.PULSE_INT) Then
-                    If APConv.StrToD(Appulsewidth1.gettime()) < APConv.StrToD(appwPulmIntPer.gettime()) * 1000 Then
+                    If APConv.StrToD(Appulsewidth1.gettime()) < APConv.StrToD(appwPulmIntPer.gettime()) Then
                         If APConv.StrToD(Appulsewidth1.gettime()) = 0 Then
                             ' Widths are sent in ms, so 0.0001 is 100 ns. A zero width is raised
                             ' to this before sending.
