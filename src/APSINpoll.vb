@@ -52,7 +52,6 @@ Public Class APSINpoll
         LastPow = Nothing
         LastADC = Nothing
         SystErrs.Clear()
-        Pending = 0
         Running = True
         tmrPoll.Start()
     End Sub

@@ -130,6 +130,8 @@ Public Class CwSweepTests
         Ui.Start()
         Ui.Connect()
         ' Internal pulse blocks the sweeps
+        Type(Form.appwPulmIntPer, "2")
+        Type(Form.Appulsewidth1, "1")
         Click(Form.btnmod)
         WaitFor(Function() Form.btnmod.Text = "ON", "pulse on")
         ClearMessages()
