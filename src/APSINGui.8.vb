@@ -552,14 +552,17 @@ Partial Public Class APSINGui
             Result = MsgBox("Do you want to restart the Controller?", MsgBoxStyle.YesNo, "Restart")
 
             If Result = MsgBoxResult.Yes Then
-                apc.AJob(New ASSEMBLE_COMMAND("", "", 0, 0, 11, 1, Nothing))
-                ' The connection is closed right after the restart request is queued.
-                CloseConnection()
+                ' The connection is closed once the restart request has gone out.
+                apc.AJob(New ASSEMBLE_COMMAND("", "", 0, 0, 11, 1, AddressOf RestartCb))
 
             End If
         Else
             connectionerror()
         End If
+    End Sub
+
+    Private Sub RestartCb(ByVal result As Integer)
+        CloseConnection()
     End Sub
 
     Private Sub rfonoff() Handles btnrfonoff.Click, btnRFOnOff1.Click, btnRFOnOff2.Click, btnRFOnOff3.Click, btnRFOnOff4.Click, btnRFOnOff5.Click, RFOnToolStripMenuItem.Click

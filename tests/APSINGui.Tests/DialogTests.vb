@@ -1,6 +1,25 @@
 Imports System.IO
+Imports APSINGui
 
 Public Class DialogTests
+    Private Shared Function Shown(Of T As Form)() As T
+        Dim f As T = Nothing
+        WaitFor(Function()
+                    f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                    Return f IsNot Nothing
+                End Function, GetType(T).Name & " shown")
+        Return f
+    End Function
+
+    Private Shared Function Slots() As String
+        Return Device.Query("xmem=4,0,/")
+    End Function
+
+    ' The device's ten slots as xmem reads them: frequency and power fields, " " when empty
+    Private Shared Function Held(ParamArray f() As String) As String
+        Return (String.Join("?", f.Concat(Enumerable.Repeat(" ", 20 - f.Length))) & "/").Trim()
+    End Function
+
     <Fact>
     Public Sub ExportConfigWritesTheStoredSettingsToAFile()
         Ui.Start()
@@ -19,5 +38,100 @@ Public Class DialogTests
         Assert.Contains("[HKEY_LOCAL_MACHINE\SOFTWARE\AlroLor\APSIN3000\global\fsweep]", text, StringComparison.OrdinalIgnoreCase)
         Assert.Contains("""startf""=""2345678""", text)
         IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub MemorySettingsReadsEditsSavesAndDeletesTheSlots()
+        Ui.Start()
+        Ui.Connect()
+        Assert.Equal("OK", Device.Query("xmem=3,0,1000000?100?2000000?-55/"))
+        Click(Form.Button3)
+        Dim m As xmem = Shown(Of xmem)()
+        Assert.Equal("1000000", Eval(Function() m.lswmem.Items(0).SubItems(1).Text))
+        Assert.Equal("-5.5", Eval(Function() m.lswmem.Items(1).SubItems(2).Text))
+        Assert.Equal("1000000", Eval(Function() m.txtmemfreq.Text))
+        Run(Sub()
+                m.lswmem.Items(2).Selected = True
+                m.txtmemfreq.Text = "3000000"
+                m.txtmempwr.Text = "1.5"
+            End Sub)
+        Click(m.btnAdd)
+        Click(m.btnSave)
+        WaitFor(Function() Not m.Visible, "dialog closed")
+        Assert.Equal(Held("1000000", "100", "2000000", "-55", "3000000", "15"), Slots())
+
+        Click(Form.Button3)
+        m = Shown(Of xmem)()
+        Assert.Equal("3000000", Eval(Function() m.lswmem.Items(2).SubItems(1).Text))
+        Run(Sub() m.lswmem.Items(1).Selected = True)
+        ClearMessages()
+        Click(m.btnmemdelsel)
+        ExpectMessage("delete setting #2")
+        Assert.Equal(Held("1000000", "100", " ", " ", "3000000", "15"), Slots())
+        Answers.Enqueue(DialogResult.No)
+        Click(m.btnmemdelall)
+        ExpectMessage("delete all settings")
+        Assert.StartsWith("1000000?100", Slots())
+        Click(m.btnmemdelall)
+        ExpectMessage("delete all settings")
+        Assert.Equal(Held(), Slots())
+        Assert.Equal(" ", Eval(Function() m.lswmem.Items(0).SubItems(1).Text))
+        Click(m.btnCancel)
+        ' Polling, held while the dialog was open, goes on
+        Device.ClearLines()
+        Device.ExpectLine("OUTP:STAT?")
+    End Sub
+
+    <Fact>
+    Public Sub SaveToMemoryStoresTheCwFrequencyAndPowerInTheChosenSlot()
+        Ui.Start()
+        Ui.Connect()
+        Assert.Equal("OK", Device.Query("xmem=0,0,/"))
+        Type(Form.Apfreq1, "1234567890")
+        Type(Form.Appwr1, "-12.5")
+        Click(Form.Button4)
+        Dim s As savemem = Shown(Of savemem)()
+        Assert.Equal("1234567890 Hz", Eval(Function() s.lblfreqval.Text))
+        Run(Sub() s.cbmem.SelectedIndex = 3)
+        Click(s.btnSave)
+        WaitFor(Function() Not s.Visible, "window closed")
+        Assert.Equal(Held(" ", " ", " ", " ", " ", " ", "1234567890", "-125"), Slots())
+        Click(Form.Button3)
+        Dim m As xmem = Shown(Of xmem)()
+        Assert.Equal("-12.5", Eval(Function() m.lswmem.Items(3).SubItems(2).Text))
+        Click(m.btnCancel)
+    End Sub
+
+    <Fact>
+    Public Sub NetworkConfigurationShowsTheDeviceSettingsAndSendsAManualAddress()
+        Ui.Start()
+        Ui.Connect()
+        Click(Form.btnnetconf)
+        Dim n As ethconf = Shown(Of ethconf)()
+        Assert.Equal(Address, Eval(Function() n.ip.Text))
+        Assert.Equal("255.255.255.0", Eval(Function() n.mask.Text))
+        Assert.Equal("62153300100001", Eval(Function() n.lblSerial.Text))
+        Assert.False(Eval(Function() n.CheckBox1.Checked))
+        Run(Sub() n.CheckBox1.Checked = True)
+        Assert.False(Eval(Function() n.ip.Enabled))
+        Run(Sub()
+                n.CheckBox1.Checked = False
+                n.ip.Text = "10.1.2.3"
+                n.mask.Text = "255.255.0.0"
+                n.gateway.Text = "10.1.0.1"
+                n.id.Text = "Bench"
+            End Sub)
+        ClearMessages()
+        Click(n.Button1)
+        ExpectMessage("Restart device with new network settings?")
+        WaitFor(Function() Not Form.apc.connected(), "connection closed")
+        Assert.Equal("""10.1.2.3""", Device.Query("SYST:COMM:LAN:IP?"))
+        Assert.Equal("""255.255.0.0""", Device.Query("SYST:COMM:LAN:SUBN?"))
+        Assert.Equal("""10.1.0.1""", Device.Query("SYST:COMM:LAN:GATE?"))
+        Assert.Equal("""Bench""", Device.Query("SYST:COMM:LAN:HOST?"))
+        Assert.Equal("MAN", Device.Query("SYST:COMM:LAN:CONF?"))
+        Assert.False(Eval(Function() n.Visible))
+        ' The stand-in keeps its LAN settings over *RST: start it afresh
+        Device.Start()
     End Sub
 End Class

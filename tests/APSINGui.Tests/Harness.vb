@@ -58,6 +58,9 @@ Public Module Ui
         cfg.AppSettings.Settings.Add("GuiVersion", rel)
         cfg.Save()
         ConfigurationManager.RefreshSection("appSettings")
+        ' Mono keeps the configuration it read first (RefreshSection does not drop it): make it read the file again
+        Dim sys As Object = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.Static Or BindingFlags.NonPublic)?.GetValue(Nothing)
+        sys?.GetType().GetField("cfg", BindingFlags.Instance Or BindingFlags.NonPublic)?.SetValue(sys, Nothing)
         Release = rel
         Form = Nothing
         UiThread = New Thread(AddressOf UiMain)
