@@ -545,6 +545,9 @@ Partial Public Class APSINGui
         upfww = New sweeptbl
         fsd = New fsend
         frd = New fread
+        ' Mono raises Load (which connects) inside the handle's creation, before the form knows its
+        ' thread, so Invoke from the comm worker would not marshal; a handle made here first does.
+        CreateHandle()
     End Sub
 
     Private ProgressObj As Progress

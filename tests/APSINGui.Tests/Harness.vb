@@ -33,7 +33,10 @@ Public Module Ui
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", reg)
         Environment.SetEnvironmentVariable("APSIN_DISCOVERY_HOSTS", Address)
         Environment.SetEnvironmentVariable("PATH", Path.Combine(RepoDir(), "stubs", "regedit", "bin", "Debug", "net48") & ":" & Environment.GetEnvironmentVariable("PATH"))
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopProgram()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             StopProgram()
+                                                             Device.StopDevice()
+                                                         End Sub
     End Sub
 
     Public Function RepoDir() As String
@@ -50,7 +53,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Start(Optional ByVal rel As String = "STANDARD")
         Device.EnsureRunning()
-        If Form IsNot Nothing AndAlso Release = rel AndAlso Not Form.IsDisposed Then Return
+        If Form IsNot Nothing AndAlso Release = rel AndAlso Not Form.IsDisposed AndAlso Responds() Then Return
         StopProgram()
         ' The release is set in the appSettings of the loaded config file, where the program
         ' reads it (Mono's RefreshSection does not re-read a changed file).
@@ -85,7 +88,18 @@ Public Module Ui
         Return UiThread.Join(WAIT_MS)
     End Function
 
+    ''' <summary>
+    ''' True while the UI thread takes steps; a program left hanging by a failed test is dropped.
+    ''' </summary>
+    Private Function Responds() As Boolean
+        If Form.BeginInvoke(New MethodInvoker(Sub()
+                                              End Sub)).AsyncWaitHandle.WaitOne(WAIT_MS) Then Return True
+        Form = Nothing
+        Return False
+    End Function
+
     Public Sub StopProgram()
+
 
         If Form IsNot Nothing AndAlso Not Form.IsDisposed AndAlso UiThread.IsAlive Then
 
@@ -150,15 +164,21 @@ Public Module Ui
                 f.DialogResult = r
             ElseIf f.GetType().Name = "DialogForm" Then
                 Dim dlg As Object = Member(f, "owner")
-                If TypeOf dlg Is FileDialog Then
+                If TypeOf dlg Is FileDialog And f.Tag Is Nothing Then
                     Dim name As String = Nothing
                     Files.TryDequeue(name)
-                    If name Is Nothing Then
-                        Invoke(dlg, "OnClickCancelButton")
-                    Else
-                        CType(Member(dlg, "fileNameComboBox"), ComboBox).Text = name
-                        Invoke(dlg, "OnClickOpenSaveButton")
-                    End If
+                    f.Tag = "answered"
+                    ' Answered outside this tick, so that a message box it raises is answered too
+                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                        If name Is Nothing Then
+                                                            Invoke(dlg, "OnClickCancelButton")
+                                                        Else
+                                                            CType(Member(dlg, "fileNameComboBox"), ComboBox).Text = name
+                                                            Invoke(dlg, "OnClickOpenSaveButton")
+                                                        End If
+                                                        ' A dialog that stays open (a folder was opened) takes the next answer
+                                                        f.Tag = Nothing
+                                                    End Sub))
                 End If
             End If
         Next
@@ -302,21 +322,26 @@ Public Module Device
         Process.Start("pkill", "-f ""APSINDevice.exe --address " & Address & """").WaitForExit(WAIT_MS)
         Dim exe As String = Path.Combine(RepoDir(), "stubs", "APSINDevice", "bin", "Debug", "net48", "APSINDevice.exe")
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ --address " & Address & " " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Proc = Process.Start(psi)
-        AddHandler Proc.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Enqueue(e.Data)
-        Proc.BeginOutputReadLine()
+        ClearLines()
         Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do
-            Try
-                Using c As New TcpClient(Address, 18)
-                End Using
-                Exit Do
-            Catch
-                Assert.True(sw.ElapsedMilliseconds < WAIT_MS, "the device stand-in did not start")
-                Thread.Sleep(100)
-            End Try
-        Loop
+        ' It says when it listens; while an old one still holds the port it ends, and is started again
+        While Not Lines.Any(Function(l) l.StartsWith("# ready"))
+            If Proc Is Nothing OrElse Proc.HasExited Then
+                Proc = Process.Start(psi)
+                AddHandler Proc.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Lines.Enqueue(e.Data)
+                Proc.BeginOutputReadLine()
+            End If
+            Assert.True(sw.ElapsedMilliseconds < WAIT_MS, "the device stand-in did not start")
+            Thread.Sleep(100)
+        End While
     End Sub
+
+    Public ReadOnly Property Pid As Integer
+        Get
+            Return Proc.Id
+        End Get
+    End Property
+
 
     Public Sub StopDevice()
         If Proc IsNot Nothing AndAlso Not Proc.HasExited Then

@@ -1,5 +1,4 @@
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Threading
 
 Public Class PollingTests
@@ -74,7 +73,7 @@ Public Class PollingTests
 
         ' The device stands still for three ticks (below the 3 s timeout); then the round ends and
         ' the next one waits for its tick: none was queued meanwhile
-        Dim pid As Integer = CType(GetType(Device).GetField("Proc", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Process).Id
+        Dim pid As Integer = Device.Pid
         Process.Start("kill", "-STOP " & pid).WaitForExit(WAIT_MS)
         Thread.Sleep(1600)
         Device.ClearLines()
