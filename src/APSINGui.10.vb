@@ -139,13 +139,13 @@ Partial Public Class APSINGui
     End Function
 
     Private Sub btnCalUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalUpload.Click
-        ' Polling stays suspended until sendCalCallback resumes it.
-        apsinpoll.susp()
         ProgressObj = New Progress
         If apc.connected Then
             If opf1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim cfg As String = opf1.FileName
                 If cfg <> "" Then
+                    ' Polling stays suspended until sendCalCallback resumes it.
+                    apsinpoll.susp()
                     sweepwin.Show(ProgressObj, FILEDIR.SEND)
                     ' Uploads get 6000 ms here; the callback puts DEFAULT_TMO back.
                     APSINcomm.setVI_ATTR_TMO_VALUE(6000)
@@ -277,7 +277,6 @@ Partial Public Class APSINGui
     End Sub
 
     Private Sub btnAttCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAttCalUpload.Click
-        apsinpoll.susp()
         ProgressObj = New Progress
         If apc.connected Then
             If opf1.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -285,6 +284,7 @@ Partial Public Class APSINGui
 
                 cfg = opf1.FileName
                 If cfg <> "" Then
+                    apsinpoll.susp()
                     sweepwin.Show(ProgressObj, FILEDIR.SEND)
                     APSINcomm.setVI_ATTR_TMO_VALUE(6000)
                     apc.AJob(New WRITEFROMFILERABBIT("tcas/", cfg, ProgressObj, AddressOf sendAttCalCallback))

@@ -471,8 +471,8 @@ Partial Public Class APSINGui
     Private ModelLFO As Boolean
     'Keeps track of whether or not this is an FMPM model
     Private ModelFMPM As Boolean
-    'Keeps track of whether or not this model supports power sweep
-    Private PowAlc As Boolean
+    'Keeps track of whether ALC is on; on at start, as the device and the green ALC button
+    Private PowAlc As Boolean = True
 
     'Delegate variable for completion callback for model info
     Dim GetApsinModelCompletedCb As DelGetApsinModelCompletedCb
@@ -545,6 +545,9 @@ Partial Public Class APSINGui
         upfww = New sweeptbl
         fsd = New fsend
         frd = New fread
+        ' Mono raises Load (which connects) inside the handle's creation, before the form knows its
+        ' thread, so Invoke from the comm worker would not marshal; a handle made here first does.
+        CreateHandle()
     End Sub
 
     Private ProgressObj As Progress
