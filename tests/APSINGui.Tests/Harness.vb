@@ -122,7 +122,12 @@ Public Module Ui
             Console.WriteLine("program ended: " & ex.ToString())
         End Try
         watch.Stop()
+        ' The program has ended: its windows go with it, as they would with its process
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.InvokeRequired Then f.Dispose()
+        Next
     End Sub
+
 
     Private Function Member(ByVal obj As Object, ByVal name As String) As Object
         Dim t As Type = obj.GetType()
