@@ -1,12 +1,4 @@
-Imports System.IO
-
 Public Class AdvancedTests
-    Private Shared Function TempFile(ByVal text As String) As String
-        Dim f As String = Path.Combine(Path.GetTempPath(), "apsin-" & Guid.NewGuid().ToString() & ".txt")
-        File.WriteAllText(f, text)
-        Return f
-    End Function
-
     Private Shared Sub Upload(ByVal b As Button, ByVal file As String)
         Files.Enqueue(file)
         Click(b)

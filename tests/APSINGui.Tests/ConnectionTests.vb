@@ -59,7 +59,7 @@ Public Class ConnectionTests
         WaitFor(Function() Form.apc.connected(), "connected through the list")
         Click(Form.btnConnect)
         WaitFor(Function() Not Form.apc.connected(), "disconnected")
-        Run(Sub() Form.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Form, New Object() {New KeyEventArgs(Keys.F2)}))
+        Press(Keys.F2)
         WaitFor(Function() Form.apc.connected(), "connected with F2")
     End Sub
 

@@ -1,12 +1,4 @@
-Imports System.IO
-
 Public Class CwSweepTests
-    Private Shared Function ListFile(ByVal ParamArray lines() As String) As String
-        Dim f As String = Path.Combine(Path.GetTempPath(), "apsin-list-" & Guid.NewGuid().ToString() & ".csv")
-        File.WriteAllLines(f, lines)
-        Return f
-    End Function
-
     <Fact>
     Public Sub CwFrequencyAndPowerReachTheDeviceWithinTheModelLimits()
         Ui.Start()
@@ -101,7 +93,7 @@ Public Class CwSweepTests
     Public Sub ListSweepRunsTheListSentToRam()
         Ui.Start()
         Ui.Connect()
-        Files.Enqueue(ListFile("1e9;-10;0.01;0.001", "1.5e9;-5;0.01;0.001", "2e9;0;0.01;0.001"))
+        Files.Enqueue(TempFile("1e9;-10;0.01;0.001" & vbLf & "1.5e9;-5;0.01;0.001" & vbLf & "2e9;0;0.01;0.001" & vbLf))
         Click(Form.btnLsweepSend)
         WaitFor(Function() Device.Query("LIST:POIN?") = "3", "list in RAM")
         ' The list editor shows the list in RAM

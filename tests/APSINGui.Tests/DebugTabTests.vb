@@ -3,12 +3,6 @@ Imports System.IO
 Imports System.Threading
 
 Public Class DebugTabTests
-    Private Shared Function TempFile(ByVal text As String, Optional ByVal name As String = Nothing) As String
-        Dim f As String = Path.Combine(Path.GetTempPath(), If(name, "apsin-" & Guid.NewGuid().ToString() & ".txt"))
-        File.WriteAllText(f, text)
-        Return f
-    End Function
-
     ' Commands go out once polling runs: the DEBUG release drops them while it connects
     Friend Shared Sub Connected()
         Ui.Start("DEBUG")
@@ -23,11 +17,6 @@ Public Class DebugTabTests
         Run(Sub() Form.TextBox9.Text = cmd)
         Click(Form.btnDebugSendCmd)
     End Sub
-
-    Private Shared Function OpenForm(Of T As Form)() As T
-        WaitFor(Function() Application.OpenForms.OfType(Of T)().Any(Function(f) f.Visible), GetType(T).Name & " shown")
-        Return Eval(Function() Application.OpenForms.OfType(Of T)().First())
-    End Function
 
     Private Shared Function PollsFor(ByVal ms As Integer) As Boolean
         Device.ClearLines()
@@ -136,7 +125,7 @@ Public Class DebugTabTests
     Public Sub CommDebugWindowShowsTheQueueAndCloses()
         Connected()
         Click(Form.debugAPSINComm)
-        Dim w As Global.APSINGui.commdebug = OpenForm(Of Global.APSINGui.commdebug)()
+        Dim w As Global.APSINGui.commdebug = Shown(Of Global.APSINGui.commdebug)()
         ' A command waits while the slow AVR upload holds the worker
         Files.Enqueue(TempFile(":00000001FF" & vbLf))
         Click(Form.btnAvrFwUpload)
@@ -147,7 +136,7 @@ Public Class DebugTabTests
         Run(Sub() w.Close())
         Assert.True(Eval(Function() w.IsDisposed))
         Click(Form.debugAPSINComm)
-        w = OpenForm(Of Global.APSINGui.commdebug)()
+        w = Shown(Of Global.APSINGui.commdebug)()
         Run(Sub() w.Close())
     End Sub
 
@@ -168,7 +157,7 @@ Public Class DebugTabTests
         Scpi("FM:STAT OFF")
         Scpi("PM:STAT OFF")
         Click(Form.Button5)
-        Dim w As Global.APSINGui.APSINFMPMCAL = OpenForm(Of Global.APSINGui.APSINFMPMCAL)()
+        Dim w As Global.APSINGui.APSINFMPMCAL = Shown(Of Global.APSINGui.APSINFMPMCAL)()
         WaitFor(Function() w.lblLfg.Text = "2048", "LFG DAC shown")
         Assert.Equal("0", Eval(Function() w.lblFmPm.Text))
         Scpi("FM:SOUR EXT")
@@ -252,7 +241,7 @@ Public Class DebugTabTests
         Click(Form.ADReadToolStripMenuItem)
         Device.ExpectLine("@13")
         Click(Form.DDSWriteToolStripMenuItem)
-        Dim w As Global.APSINGui.dds = OpenForm(Of Global.APSINGui.dds)()
+        Dim w As Global.APSINGui.dds = Shown(Of Global.APSINGui.dds)()
         Run(Sub() w.txtdds.Text = "4711")
         Click(w.btnWrite)
         Device.ExpectLine("@12 4711")

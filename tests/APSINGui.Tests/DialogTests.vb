@@ -2,15 +2,6 @@ Imports System.IO
 Imports APSINGui
 
 Public Class DialogTests
-    Private Shared Function Shown(Of T As Form)() As T
-        Dim f As T = Nothing
-        WaitFor(Function()
-                    f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                    Return f IsNot Nothing
-                End Function, GetType(T).Name & " shown")
-        Return f
-    End Function
-
     Private Shared Function Slots() As String
         Return Device.Query("xmem=4,0,/")
     End Function

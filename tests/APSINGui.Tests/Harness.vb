@@ -290,6 +290,34 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Waits, bounded, for a window of the given type to show, and gives it.
+    ''' </summary>
+    Public Function Shown(Of T As Form)() As T
+        Dim f As T = Nothing
+        WaitFor(Function()
+                    f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                    Return f IsNot Nothing
+                End Function, GetType(T).Name & " shown")
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A key pressed in the main window (KeyPreview passes every key to the form first).
+    ''' </summary>
+    Public Sub Press(ByVal key As Keys)
+        Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, New Object() {New KeyEventArgs(key)}))
+    End Sub
+
+    ''' <summary>
+    ''' Writes a file for a test: in the temp folder, under a new name unless one is given.
+    ''' </summary>
+    Public Function TempFile(ByVal text As String, Optional ByVal name As String = Nothing) As String
+        Dim f As String = Path.Combine(Path.GetTempPath(), If(name, "apsin-" & Guid.NewGuid().ToString() & ".txt"))
+        File.WriteAllText(f, text)
+        Return f
+    End Function
+
+    ''' <summary>
     ''' Connects to the device stand-in through Connect to... with its address.
     ''' </summary>
     Public Sub Connect()
@@ -369,6 +397,39 @@ Public Module Device
             Return r.ReadLine().Trim()
         End Using
     End Function
+
+    ''' <summary>
+    ''' Waits, bounded, until the device holds the value, then asserts it.
+    ''' </summary>
+    Public Sub Holds(ByVal query As String, ByVal value As String)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Device.Query(query) <> value And sw.ElapsedMilliseconds < WAIT_MS
+            Thread.Sleep(50)
+        End While
+        Assert.Equal(value, Device.Query(query))
+    End Sub
+
+    ''' <summary>
+    ''' Sends a command over a connection of the test's own; a command gets no reply.
+    ''' </summary>
+    Public Sub Send(ByVal cmd As String)
+        Using c As New TcpClient(Address, 18)
+            Dim b() As Byte = Text.Encoding.ASCII.GetBytes(cmd & vbLf)
+            c.GetStream().Write(b, 0, b.Length)
+        End Using
+    End Sub
+
+    Public Function Seen(ByVal line As String) As Integer
+        Return Device.Lines.Where(Function(l) l = line).Count()
+    End Function
+
+    Public Sub ExpectExact(ByVal line As String)
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        While Not Device.Lines.Contains(line) And sw.ElapsedMilliseconds < WAIT_MS
+            Thread.Sleep(50)
+        End While
+        Assert.Contains(line, Device.Lines)
+    End Sub
 
     Public Sub ClearLines()
         Dim l As String = Nothing

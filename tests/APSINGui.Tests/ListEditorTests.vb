@@ -1,16 +1,9 @@
 Imports System.IO
 
 Public Class ListEditorTests
-    Private Shared Function TempFile(ByVal ParamArray lines() As String) As String
-        Dim f As String = Path.Combine(Path.GetTempPath(), "apsin-list-" & Guid.NewGuid().ToString() & ".csv")
-        If lines.Length > 0 Then File.WriteAllLines(f, lines)
-        Return f
-    End Function
-
     Private Shared Function OpenEditor() As Global.APSINGui.APSINListEditor
         Click(Form.btnListEditor)
-        WaitFor(Function() Application.OpenForms.OfType(Of Global.APSINGui.APSINListEditor).Any(Function(f) f.Visible), "list editor open")
-        Return Eval(Function() Application.OpenForms.OfType(Of Global.APSINGui.APSINListEditor).First())
+        Return Shown(Of Global.APSINGui.APSINListEditor)()
     End Function
 
     <Fact>
@@ -18,7 +11,7 @@ Public Class ListEditorTests
         Ui.Start()
         Ui.Connect()
         Dim ed As Global.APSINGui.APSINListEditor = OpenEditor()
-        Files.Enqueue(TempFile("1e9;-10;0.01;0.001", "2e9;-5;0.02;0.001"))
+        Files.Enqueue(TempFile("1e9;-10;0.01;0.001" & vbLf & "2e9;-5;0.02;0.001" & vbLf))
         Click(ed.btnListOpen)
         Assert.Equal(3, Eval(Function() ed.dgvListEdit.Rows.Count))
         Click(ed.btnListSend)
@@ -38,7 +31,7 @@ Public Class ListEditorTests
         Run(Sub() ed.dgvListEdit.Rows.Clear())
         Click(ed.btnListRecv)
         WaitFor(Function() ed.dgvListEdit.Rows.Count = 3, "list received")
-        Dim saved As String = TempFile()
+        Dim saved As String = Path.Combine(Path.GetTempPath(), "apsin-" & Guid.NewGuid().ToString() & ".csv")
         Files.Enqueue(saved)
         Click(ed.btnListSave)
         WaitFor(Function() File.Exists(saved), "list saved")
@@ -60,7 +53,7 @@ Public Class ListEditorTests
         Ui.Start()
         Ui.Connect()
         Dim ed As Global.APSINGui.APSINListEditor = OpenEditor()
-        Files.Enqueue(TempFile("1e9;-10;0.01;0.001", "9e9;-10;0.01;0.001", "1e9;abc;0.01;0.001"))
+        Files.Enqueue(TempFile("1e9;-10;0.01;0.001" & vbLf & "9e9;-10;0.01;0.001" & vbLf & "1e9;abc;0.01;0.001" & vbLf))
         ClearMessages()
         Click(ed.btnListOpen)
         Dim m As String = ExpectMessage("Error opening list data file:")

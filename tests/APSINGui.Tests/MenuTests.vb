@@ -1,22 +1,7 @@
 Imports System.IO
-Imports System.Reflection
 Imports APSINGui
 
 Public Class MenuTests
-    Private Shared Function Shown(Of T As Form)() As T
-        Dim f As T = Nothing
-        WaitFor(Function()
-                    f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                    Return f IsNot Nothing
-                End Function, GetType(T).Name & " shown")
-        Return f
-    End Function
-
-    ' A key pressed in the main window (KeyPreview passes every key to the form first)
-    Private Shared Sub Press(ByVal key As Keys)
-        Run(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, New Object() {New KeyEventArgs(key)}))
-    End Sub
-
     <Fact>
     Public Sub ResetSystemResetsTheDeviceAndSendsTheDefaultsAgain()
         Ui.Start()

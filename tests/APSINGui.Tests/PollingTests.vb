@@ -1,4 +1,3 @@
-Imports System.Net.Sockets
 Imports System.Threading
 
 Public Class PollingTests
@@ -84,41 +83,3 @@ Public Class PollingTests
         Assert.True(Eval(Function() Form.apc.connected()), "no timeout")
     End Sub
 End Class
-
-''' <summary>
-''' Small steps on the device stand-in for the tab and polling tests.
-''' </summary>
-Friend Module DeviceSteps
-    ''' <summary>
-    ''' Waits, bounded, until the device holds the value, then asserts it.
-    ''' </summary>
-    Public Sub Holds(ByVal query As String, ByVal value As String)
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Device.Query(query) <> value And sw.ElapsedMilliseconds < WAIT_MS
-            Thread.Sleep(50)
-        End While
-        Assert.Equal(value, Device.Query(query))
-    End Sub
-
-    ''' <summary>
-    ''' Sends a command over a connection of the test's own; a command gets no reply.
-    ''' </summary>
-    Public Sub Send(ByVal cmd As String)
-        Using c As New TcpClient(Address, 18)
-            Dim b() As Byte = Text.Encoding.ASCII.GetBytes(cmd & vbLf)
-            c.GetStream().Write(b, 0, b.Length)
-        End Using
-    End Sub
-
-    Public Function Seen(ByVal line As String) As Integer
-        Return Device.Lines.Where(Function(l) l = line).Count()
-    End Function
-
-    Public Sub ExpectExact(ByVal line As String)
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        While Not Device.Lines.Contains(line) And sw.ElapsedMilliseconds < WAIT_MS
-            Thread.Sleep(50)
-        End While
-        Assert.Contains(line, Device.Lines)
-    End Sub
-End Module
