@@ -9,6 +9,10 @@ Public Class ConnectionTests
         Assert.Equal("SG-StandIn", Eval(Function() Form.lv1.Items(0).SubItems(1).Text))
         Assert.Equal(Address, Eval(Function() Form.lv1.Items(0).SubItems(2).Text))
         Assert.Equal("1. SG-StandIn - " & Address, Eval(Function() Form.ToolStripComboBox2.Items(0).ToString()))
+        ' Picking the device in the network toolbar's box selects its row, which connects
+        Run(Sub() Form.ToolStripComboBox2.SelectedIndex = -1)
+        Run(Sub() Form.ToolStripComboBox2.SelectedIndex = 0)
+        WaitFor(Function() Form.apc.connected() And Form.lv1.Items(0).Selected, "connected through the toolbar's box")
     End Sub
 
     <Fact>
