@@ -1019,11 +1019,11 @@ err1:
     End Sub
 
     Private Sub cbSweDelAuto_tbFreq_CheckedChanged() Handles cbSweDelAuto_tbFreq.CheckedChanged
-        FrSwOffT.Enabled = Not cbSweDelAuto_tbFreq.Checked
+        FrSwOffT.ReadOnly = cbSweDelAuto_tbFreq.Checked
     End Sub
 
     Private Sub cbSweDelAuto_tbPow_CheckedChanged() Handles cbSweDelAuto_tbPow.CheckedChanged
-        PwSwOfTi.Enabled = Not cbSweDelAuto_tbPow.Checked
+        PwSwOfTi.ReadOnly = cbSweDelAuto_tbPow.Checked
     End Sub
 
     Private Sub rblinear_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rblinear.CheckedChanged, rblog.CheckedChanged

@@ -37,20 +37,20 @@ Public Class CwSweepTests
                 Form.FrSwPo.Text = "100"
                 Form.FrSwDwTi.Text = "2"
                 Form.cbSweDelAuto_tbFreq.Checked = False
-                Form.FrSwOffT.Text = "1"
                 Form.rblog.Checked = True
                 Form.FrSwRand.Checked = True
                 Form.FrSwInf.Checked = False
                 Form.FrSwRep.Text = "3"
                 Form.rbAlcHold_SweFreq.Checked = True
             End Sub)
+        KeyIn(Form.FrSwOffT, "5")
         Click(Form.btnsweep)
         Device.ExpectLine("FREQ:MODE SWE")
         Assert.Equal("1000000000", Device.Query("FREQ:STAR?"))
         Assert.Equal("2000000000", Device.Query("FREQ:STOP?"))
         Assert.Equal("100", Device.Query("SWE:POIN?"))
         Assert.Equal("0.002", Device.Query("SWE:DWEL?"))
-        Assert.Equal("0.001", Device.Query("SWE:DEL?"))
+        Assert.Equal("0.005", Device.Query("SWE:DEL?"))
         Assert.Equal("LOG", Device.Query("SWE:SPAC?"))
         Assert.Equal("RAND", Device.Query("SWE:DIR?"))
         Assert.Equal("3", Device.Query("SWE:COUN?"))
@@ -166,8 +166,8 @@ Public Class CwSweepTests
             End Sub)
         Assert.False(Eval(Function() Form.FrSwRep.Enabled))
         Assert.True(Eval(Function() Form.PwSwRep.Enabled))
-        Assert.False(Eval(Function() Form.FrSwOffT.Enabled))
-        Assert.True(Eval(Function() Form.PwSwOfTi.Enabled))
+        Assert.True(Eval(Function() Form.FrSwOffT.ReadOnly))
+        Assert.False(Eval(Function() Form.PwSwOfTi.ReadOnly))
         Dim before As Boolean = Eval(Function() Form.cbLSweepRepInf.Checked)
         Click(Form.cbLSweepRepInf)
         Assert.Equal(before, Eval(Function() Form.tbLSweepRep.Enabled))

@@ -290,6 +290,22 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Keys typed into a text box as the keyboard sends them (WM_CHAR through its message handling),
+    ''' so that a read-only box takes none.
+    ''' </summary>
+    Public Sub KeyIn(ByVal box As TextBox, ByVal text As String)
+        ShowPage(box)
+        Run(Sub()
+                box.Focus()
+                box.SelectAll()
+                Dim wndProc As MethodInfo = box.GetType().GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+                For Each ch As Char In text
+                    wndProc.Invoke(box, New Object() {Message.Create(box.Handle, &H102, New IntPtr(AscW(ch)), IntPtr.Zero)})
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Waits, bounded, for a window of the given type to show, and gives it.
     ''' </summary>
     Public Function Shown(Of T As Form)() As T
