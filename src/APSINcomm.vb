@@ -124,15 +124,24 @@ Public Class APSINcomm
         ' Alle noch ausstehende Jobs löschen
         CleaningUp = True
         ' The worker must be stopped before the queue is drained, or it could dequeue jobs at the
-        ' same time.
-        thComm.Abort()
-        thComm.Join()
+        ' same time. A job callback on the worker itself cannot abort its own thread: its job is
+        ' reporting already, and the worker ends after it.
+        If Thread.CurrentThread IsNot thComm Then
+            thComm.Abort()
+            thComm.Join()
+        Else
+            JobCur = Nothing
+        End If
 
         ' A job cut off by the abort is still in JobCur and gets its callback with
         ' VI_ERROR_CONN_LOST.
         If JobCur IsNot Nothing Then
-            JobCur.Result = ViStatus.VI_ERROR_CONN_LOST
-            JobCur.CallbSub()
+            Try
+                JobCur.Result = ViStatus.VI_ERROR_CONN_LOST
+                JobCur.CallbSub()
+            Catch ex As Exception
+                If My.Forms.APSINGui.DebugVersion Then MsgBox("Warning in Thread 1 at 3: " & ex.Message)
+            End Try
         End If
 
         While JobQueue.Count > 0
@@ -302,7 +311,8 @@ Public Class APSINcomm
         CommdebugWindow = New commdebug()
         CommdebugWindow.Show(Me)
         ' The timer ticks on the UI thread every 500 ms. DebugClose leaves it running, so
-        ' DebugUpdate checks for a window.
+        ' DebugUpdate checks for a window. The timer of an earlier opening is released first.
+        If debugtimer IsNot Nothing Then debugtimer.Dispose()
         debugtimer = New Windows.Forms.Timer()
         debugtimer.Interval = 500
         debugtimer.Start()
@@ -381,6 +391,7 @@ Public Class APSINcomm
             ' enqueue in between without also interrupting.
             Busy = False
             Monitor.Exit(Me)
+            Dim Woken As Boolean = False
 
             Try
                 If Not JobQueueCompletedCb Is Nothing Then
@@ -389,13 +400,18 @@ Public Class APSINcomm
                     Parent.Invoke(JobQueueCompletedCb)
                     JobQueueCompletedCb = Nothing
                 End If
+            Catch Interruption As Threading.ThreadInterruptedException
+                ' AJob's wake-up ended the wait for the callback, which still runs on the UI
+                ' thread. The queue is served at once instead of sleeping.
+                JobQueueCompletedCb = Nothing
+                Woken = True
             Catch ex As Exception
                 MsgBox("Error executing JobQueueCompleted() callback" & ex.Message)
             End Try
 
             Try
                 ' An infinite sleep. Only Interrupt (new work) or Abort (shutdown) ends it.
-                Thread.Sleep(-1)
+                If Not Woken Then Thread.Sleep(-1)
             Catch Interruption As Threading.ThreadInterruptedException
                 'NOP(Interrupt)
             Catch Abor As Threading.ThreadAbortException
@@ -430,6 +446,8 @@ Public Class APSINcomm
                     Catch ThreadAbortEx As System.Threading.ThreadAbortException
                         Quit = True
                     End Try
+                    ' A callback that called close has replaced this worker: it ends here.
+                    If thComm IsNot Thread.CurrentThread Then Return
                     JobCur = Nothing
                 Catch ThreadAbortEx As System.Threading.ThreadAbortException
                     Quit = True

@@ -273,14 +273,15 @@ Public Class FWUPLOAD
             Next
 
 
-            ' and run FW Update
-            Result = RunFWUpdate(temp_path, split_array(2))
+            ' and run FW Update. RunFWUpdate sets Result itself, also on its early exits.
+            RunFWUpdate(temp_path, split_array(2))
             ' now delete temp dir.
             IO.Directory.Delete(temp_path, True)
 
         Catch e As Exception
             ' something went wrong
             MsgBox("FW update failed: " + e.Message)
+            Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
         End Try
     End Sub
     ''' <summary>
@@ -383,11 +384,11 @@ Public Class FWUPLOAD
                     Try
                         delim(0) = "/"
                         arr = curr_string.Split(delim)
-                        ' Anything not split into exactly two parts ends the wait with a system
-                        ' error, but the loader below still runs.
+                        ' Anything not split into exactly two parts ends the update with a system
+                        ' error, and the loader below does not run.
                         If arr.Length <> 2 Then
                             Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
-                            Exit While
+                            Exit Function
                         End If
                         Me.p_obj.a = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
                         ' Keeps the fraction within 0..1; "x/0" with positive x gives infinity and
@@ -408,7 +409,6 @@ Public Class FWUPLOAD
         ' and updates p_obj.a as it goes.
         Me.Result = APSINcomm.loader(Me.ip, System.Text.Encoding.Default.GetBytes(RCMbin), Me.p_obj.a)
 
-        Me.Result = ViStatus.VI_SUCCESS
         Return CInt(Me.Result)
     End Function
     Public Overrides Sub CallbSub()
@@ -568,12 +568,12 @@ Public Class AVRFWUPLOAD
                 Try
                     delim = ","
                     delim(0) = "/"
-                    ' Same "x/y" progress format as in FWUPLOAD; any other shape ends the wait
+                    ' Same "x/y" progress format as in FWUPLOAD; any other shape ends the upload
                     ' with a system error.
                     arr = currstring.Split(delim)
                     If arr.Length <> 2 Then
                         Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
-                        Exit While
+                        Exit Sub
                     End If
                     Me.p_obj.a = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
                     If Me.p_obj.a < 0 Then
@@ -613,7 +613,6 @@ Public Class RCMFWUPLOAD
     Public Overrides Sub AsyncSub()
         ' Uses the IP and path directly and reports progress through p_obj.a.
         Me.Result = APSINcomm.loader(Me.ip, Me.path, Me.p_obj.a)
-        Me.Result = ViStatus.VI_SUCCESS
     End Sub
     Public Overrides Sub CallbSub()
         Me.Caller.Parent.Invoke(Callback, New Object() {Me.Result})

@@ -25,13 +25,15 @@ Public Class ethconf
 
         ' -1 marks no open connection.
         If iApg.apc.sock_id <> -1 Then
-            ' With OkOnly the answer is always Ok, so this only informs.
-            If MsgBox("Restart device with new network settings?", MsgBoxStyle.OkOnly, "Restart?") = MsgBoxResult.Ok Then
+            ' Cancel keeps the device as it is.
+            If MsgBox("Restart device with new network settings?", MsgBoxStyle.OkCancel, "Restart?") = MsgBoxResult.Ok Then
                 If CheckBox1.Checked = True Then
-                    If id.Text <> "" Then
+                    If id.Text.Length > 29 Then
+                        MsgBox("Device name too long. 29 characters max.")
+                    ElseIf id.Text <> "" Then
                         send = True
                     Else
-                        If MsgBox("Sending Configuration without device name?", MsgBoxStyle.OkOnly, "No device name.") = MsgBoxResult.Ok Then
+                        If MsgBox("Sending Configuration without device name?", MsgBoxStyle.OkCancel, "No device name.") = MsgBoxResult.Ok Then
                             send = True
                         End If
                     End If
@@ -40,7 +42,6 @@ Public Class ethconf
                         ' Manual addressing needs all three addresses. Their format is checked
                         ' later, in formatAddresses.
                         If ip.Text <> "" And mask.Text <> "" And gateway.Text <> "" Then
-                            ' This name length check runs only when DHCP is off.
                             If id.Text.Length > 29 Then
                                 MsgBox("Device name too long. 29 characters max.")
                             Else
@@ -51,7 +52,7 @@ Public Class ethconf
                             MsgBox("Please enter all parameters.", MsgBoxStyle.Information, "Parameters")
                         End If
                     Else
-                        If MsgBox("Sending Configuration without device name?", MsgBoxStyle.OkOnly, "No device name.") = MsgBoxResult.Ok Then
+                        If MsgBox("Sending Configuration without device name?", MsgBoxStyle.OkCancel, "No device name.") = MsgBoxResult.Ok Then
                             send = True
                         End If
                     End If
@@ -176,11 +177,13 @@ Public Class ethconf
 
     Private Sub querySubnCb(ByVal result As ViStatus, ByVal rcvStr As String)
         ' Assumes one leading and two trailing characters around the address. An 11-character
-        ' reply gives Substring(1, 8). Replies shorter than 3 characters throw.
+        ' reply gives Substring(1, 8). A failed query leaves the field as it is.
+        If result <> ViStatus.VI_SUCCESS Then Exit Sub
         mask.Text = rcvStr.Substring(1, rcvStr.Length - 3)
     End Sub
 
     Private Sub queryGateCb(ByVal result As ViStatus, ByVal rcvStr As String)
+        If result <> ViStatus.VI_SUCCESS Then Exit Sub
         gateway.Text = rcvStr.Substring(1, rcvStr.Length - 3)
     End Sub
 

@@ -26,16 +26,16 @@ Public Class fwcompress
     Public Shared Function uncompress(ByVal src As String, ByVal dest As String) As Integer
 
         Dim tmppkgnm As String
-        ' Working copy in the target folder. CopyTo without overwrite fails if this name already
-        ' exists there.
+        ' Working copy in the target folder. A copy left there by an earlier unpacking is
+        ' overwritten.
         tmppkgnm = dest & IO.Path.DirectorySeparatorChar & "alrolor_apsin_tmppkg"
         Dim finfo As System.IO.FileInfo
         finfo = New IO.FileInfo(src)
-        finfo.CopyTo(tmppkgnm)
+        finfo.CopyTo(tmppkgnm, True)
         finfo = New IO.FileInfo(tmppkgnm)
         ' The copy is rewritten in place by deScrambleFWPackage, so it must be writable.
         finfo.IsReadOnly = False
-        deScrambleFWPackage(tmppkgnm)
+        If deScrambleFWPackage(tmppkgnm) <> 0 Then Return (-1)
 
         Dim zip = New KellermanSoftware.SharpZipWrapper.ZipHelper
         zip.ExtractFilesFromZip(tmppkgnm, dest, "")

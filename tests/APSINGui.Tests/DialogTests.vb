@@ -125,4 +125,24 @@ Public Class DialogTests
         ' The stand-in keeps its LAN settings over *RST: start it afresh
         Device.Start()
     End Sub
+
+    <Fact>
+    Public Sub NetworkConfigurationKeepsItsFieldsWhenTheDeviceDoesNotAnswer()
+        DebugTabTests.Connected()
+        Click(Form.btnDisablePolling)
+        Click(Form.btnnetconf)
+        Dim n As ethconf = Shown(Of ethconf)()
+        Run(Sub() n.Hide())
+        Process.Start("kill", "-STOP " & Device.Pid).WaitForExit(WAIT_MS)
+        Try
+            Click(Form.btnnetconf)
+            ExpectMessage("Communication timeout")
+            n = Shown(Of ethconf)()
+            Assert.Equal("255.255.255.0", Eval(Function() n.mask.Text))
+            Run(Sub() n.Hide())
+        Finally
+            Process.Start("kill", "-CONT " & Device.Pid).WaitForExit(WAIT_MS)
+            Click(Form.btnDisablePolling)
+        End Try
+    End Sub
 End Class

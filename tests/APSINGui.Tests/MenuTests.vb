@@ -74,6 +74,31 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub UpdateFirmwareReportsAnUpdateThatStoppedEarly()
+        Ui.Start()
+        Dim pkg As String = TempFile("", "apsin-" & Guid.NewGuid().ToString() & ".fir")
+        File.Delete(pkg)
+        ' A package with no binary for the stand-in's serial number (digit 1 where the file has 9)
+        Run(Sub() fwcompress.compress({TempFile("x", "rcm6299990000.bin")}, pkg))
+        ClearMessages()
+        Ui.Connect()
+        Files.Enqueue(pkg)
+        Click(Form.UpdateFirmwareToolStripMenuItem)
+        ExpectMessage("Error updating Firmware: -1073807360")
+        ' The program's temp folder cannot be made while a file holds its name
+        Dim block As String = TempFile("", "alrolor_apsin_tmpfw")
+        Try
+            Ui.Connect()
+            Files.Enqueue(pkg)
+            Click(Form.UpdateFirmwareToolStripMenuItem)
+            ExpectMessage("Error updating Firmware: -1073807360")
+        Finally
+            File.Delete(block)
+        End Try
+        Run(Sub() Form.upfww.Hide())
+    End Sub
+
+    <Fact>
     Public Sub SaveStoresTheSettingsInTheRegistry()
         Ui.Start()
         Type(Form.apfstopfreq, "2500000000")
