@@ -15,7 +15,9 @@ Partial Public Class APSINGui
             lblPmValue.Text = "Sensitivity"
             lblPmValueUnit.Text = "rad/V"
             apsin_puts("FM:SOUR EXT")
-            apsin_puts("LFO:STAT OFF")
+            ' The generator is switched off unless the LF output runs on it (this branch also runs
+            ' when internal FM/PM is refused below because the LF output is on).
+            If isnotSLM(SLMEnum.LFO) Then apsin_puts("LFO:STAT OFF")
             ' The internal FM/PM source also sends LFO:FREQ, taken from apFmpmFreq. Re-sending
             ' apLfoFreq here puts back the LFO's own frequency.
             apLfoFreq_ValueChanged()

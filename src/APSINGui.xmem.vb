@@ -19,13 +19,13 @@ Public Class xmem
     Public Sub showXMemReady(ByVal result As ViStatus, ByVal rcvStr As String)
         MyBase.Show()
     End Sub
-    Overloads Sub Close()
+    Private Sub xmem_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Polling is resumed only if Show suspended it, so each suspend gets exactly one resume.
+        ' As in savemem, this runs however the window closes: Cancel, Save or its close box.
         If pollingSuspended = True Then
             apg.apsinpoll.resu()
             pollingSuspended = False
         End If
-        MyBase.Close()
     End Sub
     Private Sub btnmemdelall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnmemdelall.Click
         If MsgBox("Do you want to delete all settings?", MsgBoxStyle.YesNo, "Delete All") = MsgBoxResult.Yes Then
@@ -97,6 +97,11 @@ Public Class xmem
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         If lswmem.SelectedIndices.Count = 0 Then
             MsgBox("Select Memory in List View", MsgBoxStyle.Information, "Select Memory")
+            Exit Sub
+        End If
+        ' The power is sent in tenths on Save, so only a number (or nothing) is taken.
+        If txtmempwr.Text <> "" And Not Double.TryParse(txtmempwr.Text, Nothing) Then
+            MsgBox("Enter the power in dBm as a number.", MsgBoxStyle.Critical, "Error")
             Exit Sub
         End If
         If lswmem.SelectedItems(0).SubItems.Count > 1 Then

@@ -62,5 +62,9 @@ Public Class AdvancedTests
         Ui.Disconnect()
         Click(Form.btnCalUpload)
         ExpectMessage("No device connected.")
+        Click(Form.btnAttCalUpload)
+        ExpectMessage("No device connected.")
+        ' Polling goes on after reconnecting
+        Ui.Connect()
     End Sub
 End Class

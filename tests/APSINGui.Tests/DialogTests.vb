@@ -44,8 +44,12 @@ Public Class DialogTests
         Run(Sub()
                 m.lswmem.Items(2).Selected = True
                 m.txtmemfreq.Text = "3000000"
-                m.txtmempwr.Text = "1.5"
+                m.txtmempwr.Text = "1.5 dBm"
             End Sub)
+        ClearMessages()
+        Click(m.btnAdd)
+        ExpectMessage("Enter the power in dBm as a number.")
+        Run(Sub() m.txtmempwr.Text = "1.5")
         Click(m.btnAdd)
         Click(m.btnSave)
         WaitFor(Function() Not m.Visible, "dialog closed")
@@ -68,6 +72,10 @@ Public Class DialogTests
         Assert.Equal(Held(), Slots())
         Assert.Equal(" ", Eval(Function() m.lswmem.Items(0).SubItems(1).Text))
         Click(m.btnCancel)
+        ' The window's close box ends it as well
+        Click(Form.Button3)
+        m = Shown(Of xmem)()
+        Run(Sub() CType(m, Form).Close())
         ' Polling, held while the dialog was open, goes on
         Device.ClearLines()
         Device.ExpectLine("OUTP:STAT?")
