@@ -66,7 +66,7 @@ Public Class APSINBusyWin
     Public Overloads Sub SetDesktopLocation(ByVal X As Int32, ByVal Y As Int32)
         MyBase.SetDesktopLocation(X, Y)
 
-        Me.ClientSize = New Drawing.Size(W, H)
+        Me.Size = New Drawing.Size(W, H)
     End Sub
     '---------------------------------------------------------------------------
     ' Private Methods
@@ -94,13 +94,14 @@ Public Class APSINBusyWin
     '---------------------------------------------------------------------------
     Private Sub WaitOPCCallback(ByVal result As ViStatus, ByVal rcvStr As String)
         ' The window closes whatever status comes back, including a timeout. The timeout is then
-        ' put back to DEFAULT_TMO.
+        ' put back to DEFAULT_TMO. Whether it held the focus is taken before it is hidden.
+        Dim hadFocus As Boolean = Me.Focused
         Hide()
         APSINcomm.setVI_ATTR_TMO_VALUE(APSINConst.DEFAULT_TMO)
         If idisableControl IsNot Nothing Then
             idisableControl.Enabled = True
             ' Focus returns to the control only if the busy window held it.
-            If Me.Focused Then
+            If hadFocus Then
                 idisableControl.Focus()
             End If
         End If

@@ -440,6 +440,8 @@ Partial Public Class APSINGui
             End If
 
             If Not fin Then
+                ' readreg never clears errstr: a missing "last" must not stop this read.
+                errstr = ""
                 Dim amount As String = readreg("connections", "nr", errstr)
                 If errstr = "" Then
                     Dim n As Integer = StrToI32(amount)
@@ -814,6 +816,7 @@ Partial Public Class APSINGui
             ' SetValue stores Boolean arguments as their text, "True" or "False", which the
             ' Boolean ReadRegDef parses back.
             regkey.SetValue(valname, value)
+            regkey.Close()
 
             Return True
         Catch ex As Exception

@@ -174,7 +174,8 @@ Partial Public Class APSINGui
         Dim filename As String
         ' The form state is saved first so that the exported key holds the current settings.
         saveform()
-        sfdconfig.ShowDialog()
+        ' A cancelled dialog exports nothing, even though it keeps the name of an earlier export.
+        If sfdconfig.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         filename = sfdconfig.FileName
         ' An empty name exports nothing.
         If Not filename = "" Then
@@ -667,7 +668,7 @@ Partial Public Class APSINGui
         If slm And SLMEnum.FM_EXT Then retstr &= "FM" & " and "
         If slm And SLMEnum.PM_EXT Then retstr &= "PM" & " and "
         If slm And SLMEnum.LFO Then retstr &= "LF Output" & " and "
-        If slm And SLMEnum.FMPM_LFG Then retstr &= "LF Output for FM/PM"
+        If slm And SLMEnum.FMPM_LFG Then retstr &= "LF Output for FM/PM" & " and "
 
         If retstr.Length > 5 Then
             retstr = retstr.Substring(0, Math.Max(0, retstr.Length - 5)) 'cuts off the last " and "

@@ -450,6 +450,7 @@ Public Class APSINListEditor
             ' parsing.
             UserfileToListEditor(ramListFile, le)           'copy list file to list editor
             apg.sweepwin.Hide()
+            If le.hasErr() Then le.Show("Error in received list data:")
         Else
             'error - specify cause
             apg.sweepwin.Hide()
