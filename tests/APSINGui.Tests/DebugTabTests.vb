@@ -288,13 +288,13 @@ Public Class DebugTabTests
         WaitFor(Function() Not Form.apc.connected(), "disconnected for the restart")
         Click(Form.upfww.Button1)
         ' A device that takes the file but does not answer: the loader times out
-        Process.Start("kill", "-STOP " & Device.Pid).WaitForExit(WAIT_MS)
+        Device.Pause(True)
         Try
             Files.Enqueue(TempFile("RCMFW", "apsin-rcm-" & Guid.NewGuid().ToString() & ".bin"))
             Click(Form.btnRcmFwUpload)
             ExpectMessage("Error updating Firmware: -1073807339")
         Finally
-            Process.Start("kill", "-CONT " & Device.Pid).WaitForExit(WAIT_MS)
+            Device.Pause(False)
         End Try
     End Sub
 #End Region

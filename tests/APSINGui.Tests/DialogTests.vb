@@ -141,7 +141,7 @@ Public Class DialogTests
         Click(Form.btnnetconf)
         Dim n As ethconf = Shown(Of ethconf)()
         Run(Sub() n.Hide())
-        Process.Start("kill", "-STOP " & Device.Pid).WaitForExit(WAIT_MS)
+        Device.Pause(True)
         Try
             Click(Form.btnnetconf)
             ExpectMessage("Communication timeout")
@@ -149,7 +149,7 @@ Public Class DialogTests
             Assert.Equal("255.255.255.0", Eval(Function() n.mask.Text))
             Run(Sub() n.Hide())
         Finally
-            Process.Start("kill", "-CONT " & Device.Pid).WaitForExit(WAIT_MS)
+            Device.Pause(False)
             Click(Form.btnDisablePolling)
         End Try
     End Sub

@@ -385,11 +385,13 @@ Public Module Device
         End While
     End Sub
 
-    Public ReadOnly Property Pid As Integer
-        Get
-            Return Proc.Id
-        End Get
-    End Property
+    ''' <summary>
+    ''' Stops the stand-in's process, which then takes connections and data but answers nothing,
+    ''' or lets it go on.
+    ''' </summary>
+    Public Sub Pause(ByVal paused As Boolean)
+        Process.Start("kill", If(paused, "-STOP ", "-CONT ") & Proc.Id).WaitForExit(WAIT_MS)
+    End Sub
 
 
     Public Sub StopDevice()

@@ -72,11 +72,10 @@ Public Class PollingTests
 
         ' The device stands still for three ticks (below the 3 s timeout); then the round ends and
         ' the next one waits for its tick: none was queued meanwhile
-        Dim pid As Integer = Device.Pid
-        Process.Start("kill", "-STOP " & pid).WaitForExit(WAIT_MS)
+        Device.Pause(True)
         Thread.Sleep(1600)
         Device.ClearLines()
-        Process.Start("kill", "-CONT " & pid).WaitForExit(WAIT_MS)
+        Device.Pause(False)
         Thread.Sleep(300)
         Assert.InRange(Seen("OUTP:STAT?"), 0, 2)
         Device.ExpectLine("POW?")
