@@ -3,6 +3,8 @@ Imports ZipHelper
 Imports System.Threading
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Data.SqlClient
+Imports Ionic.Zip
 
 Partial Public Class APSINGui
     Inherits System.Windows.Forms.Form
