@@ -85,8 +85,8 @@ Public Class APSINBusyWin
         End If
         tmrProgress.Start()
         If iAPC IsNot Nothing Then
-            ' 30000 ms, the same as BUSY_TMO, gives "*OPC?" time to wait for a long operation.
-            APSINcomm.setVI_ATTR_TMO_VALUE(30000)
+            ' BUSY_TMO gives "*OPC?" time to wait for a long operation.
+            APSINcomm.setVI_ATTR_TMO_VALUE(APSINConst.BUSY_TMO)
             iAPC.AJob(New APQUERY("*OPC?", AddressOf WaitOPCCallback))
         End If
     End Sub

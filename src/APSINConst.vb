@@ -53,9 +53,6 @@ Public Class APSINConst
 
     ' PE default settings
     Public Const POW_ZEROATT_PE1 As Double = -30
-    ''' <summary>
-    ''' These zero-attenuation levels equal the literals used in Pow_ExtAttCrossing.
-    ''' </summary>
     Public Const POW_ZEROATT_PE2 As Double = -30
     Public Const POW_ZEROATT_PE3 As Double = -20
     Public Const POW_ZEROATT_PE4 As Double = -20

@@ -247,13 +247,13 @@ Partial Public Class APSINGui
                     MsgBox("Not implemented for use in asynchronous communication class")
                 ElseIf id = 1 Then
                     If Not temp = 0 Then
-                        ' isnull counts consecutive zero readings, up to 3, and any non-zero
+                        ' zero_count counts consecutive zero readings, up to 3, and any non-zero
                         ' reading resets it. Exceptions are swallowed, so a failed UI update is
                         ' silent.
-                        isnull = 0
+                        zero_count = 0
                     Else
-                        If isnull < 3 Then
-                            isnull += 1
+                        If zero_count < 3 Then
+                            zero_count += 1
                         End If
                     End If
                 End If
@@ -304,7 +304,6 @@ Partial Public Class APSINGui
 
 
                 Dim friendlyname As String
-                Dim returnstr As String
                 ' When no supplier is set, the prompt names the device "APSIN device".
                 If GuiSupplier = "" Then
                     friendlyname = "APSIN device"
@@ -312,17 +311,13 @@ Partial Public Class APSINGui
                     friendlyname = "device"
                 End If
 
-                returnstr = "Do you really want to upload new firmware to " + friendlyname + "?"
-
                 ' result holds first the MsgBoxResult and then the DialogResult. Both compare as
                 ' Integer.
-                result = MsgBox(returnstr, MsgBoxStyle.OkCancel, "Firmware Uploader")
+                result = MsgBox("Do you really want to upload new firmware to " + friendlyname + "?", MsgBoxStyle.OkCancel, "Firmware Uploader")
                 If result = MsgBoxResult.Ok Then
                     result = opffirmware.ShowDialog
                     If result = DialogResult.OK Then
-                        Dim ufc As New fwc
-                        ufc.filename = opffirmware.FileName
-                        Dim upfw As FWUPLOAD = New FWUPLOAD(con.ip, ufc.filename, AddressOf updateFwCallback)
+                        Dim upfw As FWUPLOAD = New FWUPLOAD(con.ip, opffirmware.FileName, AddressOf updateFwCallback)
 
                         ' The progress window is bound to the job's p_obj before the job is
                         ' queued. This lets it receive progress from the start.
@@ -344,7 +339,7 @@ Partial Public Class APSINGui
         If result = -100 Then 'Invalid package
             upfww.Hide()
             MsgBox("Invalid firmware file!", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "ERROR!!!")
-        ElseIf result <> 0 And result <> -1073807194 Then
+        ElseIf result <> ViStatus.VI_SUCCESS And result <> ViStatus.VI_ERROR_CONN_LOST Then
             upfww.Hide()
             MsgBox("Error updating Firmware: " & result.ToString)
         Else
@@ -355,15 +350,11 @@ Partial Public Class APSINGui
 
     Private Sub btnRcmFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRcmFwUpload.Click
         Dim fdlg As New OpenFileDialog
-        Dim fwc As fwc
         Dim rcmfw As RCMFWUPLOAD
 
         fdlg.Filter = "BIN files (*.bin)|*.bin"
         If fdlg.ShowDialog() = DialogResult.OK Then
-            fwc = New fwc
-            fwc.filename = fdlg.FileName
-
-            rcmfw = New RCMFWUPLOAD(con.ip, fwc.filename, AddressOf updateFwCallback)
+            rcmfw = New RCMFWUPLOAD(con.ip, fdlg.FileName, AddressOf updateFwCallback)
 
             upfww.Show(rcmfw.p_obj)
             apc.AJob(rcmfw)
@@ -371,15 +362,11 @@ Partial Public Class APSINGui
     End Sub
     Private Sub btnAvrFwUpload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAvrFwUpload.Click
         Dim fdlg As New OpenFileDialog
-        Dim fwc As fwc
         Dim avrfw As AVRFWUPLOAD
 
         fdlg.Filter = "HEX files (*.hex)|*.hex"
         If fdlg.ShowDialog() = DialogResult.OK Then
-            fwc = New fwc
-            fwc.filename = fdlg.FileName
-
-            avrfw = New AVRFWUPLOAD(con.ip, fwc.filename, AddressOf updateAVRFwCallback)
+            avrfw = New AVRFWUPLOAD(con.ip, fdlg.FileName, AddressOf updateAVRFwCallback)
 
             upfww.Show(avrfw.p_obj)
             apc.AJob(avrfw)
@@ -563,25 +550,24 @@ Partial Public Class APSINGui
         End If
     End Sub
     Private Sub handleQuesModCond(ByVal QuesModCond As Integer) Handles apsinpoll.evQuesModCond
-        ' Each modulation has a pair of bits: FM uses &H1/&H2, PM uses &H4/&H8 and AM uses
-        ' &H10/&H20. If both bits of a pair are set, only the first, "too high" message is shown.
-        If (QuesModCond And &H1) Then
+        ' Each modulation has a pair of bits, the MAX bit before the MIN bit. If both bits of a pair are set, only the first, "too high" message is shown.
+        If (QuesModCond And QUES_MODflags.FM_SENS_MAX) Then
             lblQuesModFm.Text = "SENSITIVITY TOO HIGH"
-        ElseIf (QuesModCond And &H2) Then
+        ElseIf (QuesModCond And QUES_MODflags.FM_SENS_MIN) Then
             lblQuesModFm.Text = "SENSITIVITY TOO LOW"
         Else
             lblQuesModFm.Text = ""
         End If
-        If (QuesModCond And &H4) Then
+        If (QuesModCond And QUES_MODflags.PM_SENS_MAX) Then
             lblQuesModPm.Text = "SENSITIVITY TOO HIGH"
-        ElseIf (QuesModCond And &H8) Then
+        ElseIf (QuesModCond And QUES_MODflags.PM_SENS_MIN) Then
             lblQuesModPm.Text = "SENSITIVITY TOO LOW"
         Else
             lblQuesModPm.Text = ""
         End If
-        If (QuesModCond And &H10) Then
+        If (QuesModCond And QUES_MODflags.AM_POW_MAX) Then
             lblQuesModAm.Text = "AM MODULATION" + System.Environment.NewLine + "DEPTH TOO HIGH" + System.Environment.NewLine + "Decrease depth or" + System.Environment.NewLine + "decrease output" + System.Environment.NewLine + "power"
-        ElseIf (QuesModCond And &H20) Then
+        ElseIf (QuesModCond And QUES_MODflags.AM_POW_MIN) Then
             lblQuesModAm.Text = "AM MODULATION" + System.Environment.NewLine + "DEPTH TOO HIGH" + System.Environment.NewLine + "Decrease depth or" + System.Environment.NewLine + "increase output" + System.Environment.NewLine + "power"
         Else
             lblQuesModAm.Text = ""

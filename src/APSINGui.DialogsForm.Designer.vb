@@ -597,7 +597,7 @@ Partial Class APSINGui
         Me.gbLfoLfg.ResumeLayout(False)
         Me.gbLfoLfg.PerformLayout()
         Me.TabPageDebug.ResumeLayout(False)
-        Me.afdasaera.ResumeLayout(False)
+        Me.tabsDebug.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
         Me.GroupBox14.ResumeLayout(False)
         Me.tbXDebug.ResumeLayout(False)

@@ -10,38 +10,38 @@ Partial Public Class APSINGui
 
 
         If ModelALC Then
-            ApModelConst.POW_STEP = 0.1
-            Appwr1.stepping = 0.1
+            ApModelConst.POW_STEP = APSINConst.POW_STEP_MIN_ALC
+            Appwr1.stepping = APSINConst.POW_STEP_MIN_ALC
             apPowStar.MinStep = 0
             apPowStop.MinStep = 0
         Else
-            ApModelConst.POW_STEP = 0.5
-            Appwr1.stepping = 0.5
-            apPowStar.MinStep = 0.5
-            apPowStop.MinStep = 0.5
+            ApModelConst.POW_STEP = APSINConst.POW_STEP_MIN
+            Appwr1.stepping = APSINConst.POW_STEP_MIN
+            apPowStar.MinStep = APSINConst.POW_STEP_MIN
+            apPowStop.MinStep = APSINConst.POW_STEP_MIN
         End If
 
         If Model6000 Then
-            ApModelConst.FREQ_MAX = 6.5000000000E+9
-            Apfreq1.maxfreq = 6.5000000000E+9
-            apfstartfreq.maxfreq = 6.5000000000E+9
-            apfstopfreq.maxfreq = 6.5000000000E+9
+            ApModelConst.FREQ_MAX = APSINConst.FREQ_MAX_6000
+            Apfreq1.maxfreq = APSINConst.FREQ_MAX_6000
+            apfstartfreq.maxfreq = APSINConst.FREQ_MAX_6000
+            apfstopfreq.maxfreq = APSINConst.FREQ_MAX_6000
         Else
 
 
             Try
                 ' If parsing a current value throws, the limits set before that point stay applied
                 ' and only a message is shown.
-                ApModelConst.FREQ_MAX = 3400000000
-                Apfreq1.maxfreq = 3400000000
+                ApModelConst.FREQ_MAX = APSINConst.FREQ_MAX_3000
+                Apfreq1.maxfreq = APSINConst.FREQ_MAX_3000
 
-                apfstartfreq.maxfreq = 3400000000
-                apfstopfreq.maxfreq = 3400000000
+                apfstartfreq.maxfreq = APSINConst.FREQ_MAX_3000
+                apfstopfreq.maxfreq = APSINConst.FREQ_MAX_3000
                 ' Lowering the limit to 3.4 GHz also clamps the values already entered, so none
                 ' stays above the new maximum.
-                Apfreq1.setf(ToStr(Math.Min(StrToD(Apfreq1.getfreq), 3400000000 )), True)
-                apfstartfreq.setf(ToStr(Math.Min(StrToD(apfstartfreq.getfreq), 3400000000 )))
-                apfstopfreq.setf(ToStr(Math.Min(StrToD(apfstopfreq.getfreq), 3400000000 )))
+                Apfreq1.setf(ToStr(Math.Min(StrToD(Apfreq1.getfreq), APSINConst.FREQ_MAX_3000)), True)
+                apfstartfreq.setf(ToStr(Math.Min(StrToD(apfstartfreq.getfreq), APSINConst.FREQ_MAX_3000)))
+                apfstopfreq.setf(ToStr(Math.Min(StrToD(apfstopfreq.getfreq), APSINConst.FREQ_MAX_3000)))
 
 
             Catch
@@ -53,20 +53,20 @@ Partial Public Class APSINGui
         If GuiVersion = GUIVERSIONS.DEBUG Then
             ApModelConst.FREQ_MIN = 0
         Else
-            ApModelConst.FREQ_MIN = 9000
+            ApModelConst.FREQ_MIN = APSINConst.FREQ_MIN
         End If
 
         ' Only the main frequency box gets the lower debug limit; the sweep start and stop boxes
-        ' keep 9000 in every build.
+        ' keep FREQ_MIN in every build.
         Apfreq1.minfreq = ApModelConst.FREQ_MIN
-        apfstartfreq.minfreq = 9000
-        apfstopfreq.minfreq = 9000
+        apfstartfreq.minfreq = APSINConst.FREQ_MIN
+        apfstopfreq.minfreq = APSINConst.FREQ_MIN
 
 
         If ModelPE Then
-            ApModelConst.POW_MIN = -150
+            ApModelConst.POW_MIN = APSINConst.POW_MIN_PE
         Else
-            ApModelConst.POW_MIN = -70
+            ApModelConst.POW_MIN = APSINConst.POW_MIN
         End If
 
         ' Appwr1 takes its limits scaled by ten, e.g. POW_MIN -70 becomes -700 and POW_MAX 25
@@ -75,7 +75,7 @@ Partial Public Class APSINGui
         apPowStar.MinVal = ApModelConst.POW_MIN
         apPowStop.MinVal = ApModelConst.POW_MIN
 
-        ApModelConst.POW_MAX = 25
+        ApModelConst.POW_MAX = APSINConst.POW_MAX
         Appwr1.maxpwr = ApModelConst.POW_MAX * 10
         apPowStar.MaxVal = ApModelConst.POW_MAX
         apPowStop.MaxVal = ApModelConst.POW_MAX
@@ -95,15 +95,15 @@ Partial Public Class APSINGui
 
 
         ApModelConst.DWEL_DEL_MIN = 0.001
-        ApModelConst.DWEL_MAX = 60
-        ApModelConst.DEL_MAX = 60
-        ApModelConst.DWEL_MIN = 0.00005
-        ApModelConst.DEL_MIN = 0
+        ApModelConst.DWEL_MAX = APSINConst.TIME_MAX
+        ApModelConst.DEL_MAX = APSINConst.TIME_MAX
+        ApModelConst.DWEL_MIN = APSINConst.TIME_DWEL_MIN
+        ApModelConst.DEL_MIN = APSINConst.TIME_DEL_MIN
 
     End Sub
 
 
-    Private Sub other_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub APSINGui_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Settings are saved first, then the connection is closed, and apc is disposed last, after
         ' nothing else uses it.
@@ -114,7 +114,7 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub other_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub APSINGui_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F2 Then OpenConnectionTo(False, Nothing)
         If e.KeyCode = Keys.F1 Then
             Help.ShowHelp(Me, HelpProvider1.HelpNamespace)
@@ -136,7 +136,7 @@ Partial Public Class APSINGui
 
 
     Private Sub ExitToolStripMenuItem2_Click() Handles ExitToolStripMenuItem2.Click, Toolexit.Click
-        ' other_FormClosing saves the settings and disconnects.
+        ' APSINGui_FormClosing saves the settings and disconnects.
         Close()
     End Sub
 
@@ -218,13 +218,13 @@ Partial Public Class APSINGui
             n = temp_str.Split("\").Length - 1  'number output
 
 
-            Dim temp_var As Integer
+            Dim dev_count As Integer
             Dim i As Integer
 
             Dim usestr As String
             Dim indic As String
 
-            temp_var = 0
+            dev_count = 0
 
             For i = 0 To n - 1
 
@@ -235,66 +235,66 @@ Partial Public Class APSINGui
                 ' and "\" ending the record.
                 If (usestr <> "-1") Then
 
-                    mac(temp_var) = ""
+                    mac(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        mac(temp_var) = mac(temp_var) + temp_str.Substring(0, 1)
+                        mac(dev_count) = mac(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    ip(temp_var) = ""
+                    ip(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        ip(temp_var) = ip(temp_var) + temp_str.Substring(0, 1)
+                        ip(dev_count) = ip(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    mask(temp_var) = ""
+                    mask(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        mask(temp_var) = mask(temp_var) + temp_str.Substring(0, 1)
+                        mask(dev_count) = mask(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    gate(temp_var) = ""
+                    gate(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        gate(temp_var) = gate(temp_var) + temp_str.Substring(0, 1)
+                        gate(dev_count) = gate(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    id(temp_var) = ""
+                    id(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        id(temp_var) = id(temp_var) + temp_str.Substring(0, 1)
+                        id(dev_count) = id(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    dhcp(temp_var) = ""
+                    dhcp(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        dhcp(temp_var) = temp_str.Substring(0, 1)
+                        dhcp(dev_count) = temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    SN(temp_var) = ""
+                    SN(dev_count) = ""
                     Do Until temp_str.StartsWith("?")
-                        SN(temp_var) = SN(temp_var) + temp_str.Substring(0, 1)
+                        SN(dev_count) = SN(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
 
                     temp_str = temp_str.Remove(0, 1)
 
-                    version(temp_var) = ""
+                    version(dev_count) = ""
                     Do Until temp_str.StartsWith("\")
-                        version(temp_var) = version(temp_var) + temp_str.Substring(0, 1)
+                        version(dev_count) = version(dev_count) + temp_str.Substring(0, 1)
                         temp_str = temp_str.Remove(0, 1)
                     Loop
                     temp_str = temp_str.Remove(0, 1)
 
-                    ' temp_var counts only the records kept, so list row i, combo entry i and
+                    ' dev_count counts only the records kept, so list row i, combo entry i and
                     ' mac(i)/ip(i)/id(i) all refer to the same unit.
-                    temp_var += 1
+                    dev_count += 1
                 Else
                     ' A record starting with "-1" is dropped by removing the two marker characters
                     ' and its "\" terminator; it takes no array slot.
@@ -307,7 +307,7 @@ Partial Public Class APSINGui
             Dim j As Integer
 
 
-            For i = 0 To temp_var - 1
+            For i = 0 To dev_count - 1
 
                 j = i + 1
 
@@ -341,7 +341,7 @@ Partial Public Class APSINGui
     End Sub
 
 
-    Private Sub other_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub APSINGui_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         busyWin.setDisableObject(tabs)
 
 
@@ -388,7 +388,7 @@ Partial Public Class APSINGui
     End Sub
 
     Private Sub GUI_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        ' other_Load calls this directly after Show; the flag keeps the search and auto-connect
+        ' APSINGui_Load calls this directly after Show; the flag keeps the search and auto-connect
         ' from running a second time if the Shown event also fires.
         If Not WasValidatedOnce Then
             search_r()
@@ -764,11 +764,11 @@ Partial Public Class APSINGui
     End Sub
 
     Private Sub AutocalCb(ByVal result As Integer)
-        If result = 0 Then
+        If result = ViStatus.VI_SUCCESS Then
             ' On success the window is left to Done instead of being hidden.
             autocalwin.Done()
             Exit Sub
-        ElseIf result <> -1073807339 Then
+        ElseIf result <> ViStatus.VI_ERROR_TMO Then
             MsgBox("An error occurred while Auto Calibration was running")
         End If
         autocalwin.Hide()

@@ -227,7 +227,7 @@ Partial Public Class APSINGui
         '
         'TabPageDebug
         '
-        Me.TabPageDebug.Controls.Add(Me.afdasaera)
+        Me.TabPageDebug.Controls.Add(Me.tabsDebug)
         Me.TabPageDebug.Location = New System.Drawing.Point(4, 25)
         Me.TabPageDebug.Name = "TabPageDebug"
         Me.TabPageDebug.Padding = New System.Windows.Forms.Padding(3)
@@ -236,16 +236,16 @@ Partial Public Class APSINGui
         Me.TabPageDebug.Text = "X"
         Me.TabPageDebug.UseVisualStyleBackColor = True
         '
-        'afdasaera
+        'tabsDebug
         '
-        Me.afdasaera.Controls.Add(Me.TabPage1)
-        Me.afdasaera.Controls.Add(Me.tbXDebug)
-        Me.afdasaera.Controls.Add(Me.tbXApem)
-        Me.afdasaera.Location = New System.Drawing.Point(0, 0)
-        Me.afdasaera.Name = "afdasaera"
-        Me.afdasaera.SelectedIndex = 0
-        Me.afdasaera.Size = New System.Drawing.Size(620, 344)
-        Me.afdasaera.TabIndex = 32
+        Me.tabsDebug.Controls.Add(Me.TabPage1)
+        Me.tabsDebug.Controls.Add(Me.tbXDebug)
+        Me.tabsDebug.Controls.Add(Me.tbXApem)
+        Me.tabsDebug.Location = New System.Drawing.Point(0, 0)
+        Me.tabsDebug.Name = "tabsDebug"
+        Me.tabsDebug.SelectedIndex = 0
+        Me.tabsDebug.Size = New System.Drawing.Size(620, 344)
+        Me.tabsDebug.TabIndex = 32
         '
         'TabPage1
         '

@@ -294,7 +294,7 @@ Partial Public Class APSINGui
         Me.Label16 = New System.Windows.Forms.Label
         Me.Label14 = New System.Windows.Forms.Label
         Me.TabPageDebug = New System.Windows.Forms.TabPage
-        Me.afdasaera = New System.Windows.Forms.TabControl
+        Me.tabsDebug = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.GroupBox14 = New System.Windows.Forms.GroupBox
         Me.btnCalUpload = New System.Windows.Forms.Button
@@ -563,7 +563,7 @@ Partial Public Class APSINGui
         Me.gbLfoSour.SuspendLayout()
         Me.gbLfoLfg.SuspendLayout()
         Me.TabPageDebug.SuspendLayout()
-        Me.afdasaera.SuspendLayout()
+        Me.tabsDebug.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.GroupBox14.SuspendLayout()
         Me.tbXDebug.SuspendLayout()

@@ -255,7 +255,7 @@ Partial Public Class APSINGui
         apsin_puts("PULM:INT:PER " & appwPulmIntPer.gettime() & " MS", ReplaceID.PULM_INT_PER)
     End Sub
 
-    Private Sub txtstepp_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PwSwPo.Leave
+    Private Sub PwSwPo_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PwSwPo.Leave
         On Error GoTo err1
         ' Over 3855 steps only a warning is shown and the text is kept. A value that fails to
         ' convert is cleared instead.
@@ -270,8 +270,8 @@ err1:
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If apc.connected Then
-            Dim con As New xmem(Me)
-            con.Show()
+            Dim xmemwin As New xmem(Me)
+            xmemwin.Show()
         Else : connectionerror()
         End If
     End Sub
@@ -288,7 +288,7 @@ err1:
         ' Phase changes are refused while the FREQ flag is set.
         If isnotSLM(SLMEnum.FREQ) Then
             Dim cmdstr As String
-            cmdstr = CStr(Apphase1.getphase()) & "?" & CStr(0) & "/"
+            cmdstr = CStr(Apphase1.getphase()) & "?0/"
             apc.AJob(New ASSEMBLE_COMMAND(cmdstr, "", cmdstr.Length, 0, ReplaceID.PHAS_PHAS, 1, Nothing))
         Else
             msgSLMResourceConflict()
@@ -354,15 +354,11 @@ err1:
     End Sub
 
     Private Sub apLfoFreq_ValueChanged() Handles apLfoFreq.ValueChanged
-        Dim Val As Double
-        Val = apLfoFreq.GetVal()
-        apsin_puts("LFO:FREQ " & APConv.ToStr(Val))
+        apsin_puts("LFO:FREQ " & APConv.ToStr(apLfoFreq.GetVal()))
     End Sub
 
     Private Sub apLfoAmpl_ValueChanged() Handles apLfoAmpl.ValueChanged
-        Dim Val As Double
-        Val = apLfoAmpl.GetVal()
-        apsin_puts("LFO:AMPL " & APConv.ToStr(Val))
+        apsin_puts("LFO:AMPL " & APConv.ToStr(apLfoAmpl.GetVal()))
     End Sub
 
     Private Sub rbLfoShapSine_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbLfoShapSine.CheckedChanged
@@ -465,10 +461,10 @@ err1:
     ''' <remarks></remarks>
     Private Sub OpenConnectionTo(ByVal ShortTimeout As Boolean, _
                                  Optional ByVal IPAddr As String = Nothing)
-        Dim i, errSta As Integer
+        Dim i, con_count As Integer
         Dim conStr As String
         Dim SelItem As Integer = -1
-        Dim mac_reg As String
+        Dim reg_err As String
         Dim found_mac As Boolean
         Dim item_temp As String
         Dim ipadr As IPAddress
@@ -480,8 +476,7 @@ err1:
                 Exit Sub
             End If
             SelItem = lv1.SelectedItems(0).Index
-            conStr = lv1.Items(SelItem).SubItems(2).Text
-            con.ip = conStr
+            con.ip = lv1.Items(SelItem).SubItems(2).Text
             con.id = lv1.Items(SelItem).SubItems(1).Text
             con.mac = mac(SelItem)
         Else 'get the IP address and ID from the specified parameter
@@ -515,7 +510,7 @@ err1:
         End If
 
         found_mac = False
-        mac_reg = ""
+        reg_err = ""
         'open the new connection
         txtRecv1.Text = "trying to connect to: " & con.ip
         StatusStrip1.Update()
@@ -548,24 +543,24 @@ err1:
         writereg("connections", "last", con.mac)
 
         'find out if it was already stored in the registry
-        conStr = readreg("connections", "nr", mac_reg)
+        conStr = readreg("connections", "nr", reg_err)
         'parameters: section, key  returns value
-        If (mac_reg = "") Then  'is the number of stored connections still 0 (first time)?
+        If (reg_err = "") Then  'is the number of stored connections still 0 (first time)?
             'no
-            errSta = APConv.StrToI32(conStr)
+            con_count = APConv.StrToI32(conStr)
             ' Entries are stored under keys "1" to the count. A device id already present is not
             ' added twice.
-            For i = 1 To errSta
-                item_temp = readreg("connections", CStr(i), mac_reg)
+            For i = 1 To con_count
+                item_temp = readreg("connections", CStr(i), reg_err)
                 If con.mac = item_temp Then 'already in the list?
                     found_mac = True
                     Exit For
                 End If
             Next
             If found_mac = False Then
-                errSta = errSta + 1
-                writereg("connections", "nr", CStr(errSta))
-                writereg("connections", CStr(errSta), con.mac) 'write the id of the apsin with this number
+                con_count = con_count + 1
+                writereg("connections", "nr", CStr(con_count))
+                writereg("connections", CStr(con_count), con.mac) 'write the id of the apsin with this number
             End If
         Else 'yes
             writereg("connections", "nr", "1")
@@ -693,7 +688,7 @@ err1:
         ' Old buffered data is cleared and the timeout set before any command. In VISA this
         ' timeout is in milliseconds.
         APSINcomm.clearbuf(apc.sock_id)
-        APSINcomm.setVI_ATTR_TMO_VALUE(3000)
+        APSINcomm.setVI_ATTR_TMO_VALUE(APSINConst.DEFAULT_TMO)
         setSLM(SLMEnum.NONE)
         ' Echo is turned off before the *IDN? query is sent.
         apsin_puts("SYST:COMM:SOCK:ECHO OFF")

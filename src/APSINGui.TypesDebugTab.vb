@@ -102,35 +102,32 @@ Partial Public Class APSINGui
         ' non virtual attenuator steps, WHEN and ONLY WHEN power range Independent
         ' attenuator (PEx) is present.
         ' -------------------------------------------------------------------------------
-        Dim lowPowA As Double
+        Dim lowPow As Double
         ' True when the lower of the two powers is below the zero-attenuation level of the fitted
         ' PE version. Example: PE3 (level -20), powers -10 and -25 give True; -10 and -15 give
         ' False. With no PE model, or any other PEVersion value, the result is always False.
-        Dim highPowB As Double
         Dim pow_zeroatt As Double
 
         If Not ModelPE Then
             Return False
         End If
 
-        lowPowA = Math.Min(PowA, PowB)
-        highPowB = Math.Max(PowA, PowB)
+        lowPow = Math.Min(PowA, PowB)
 
         Select Case PEVersion
             Case PEVERS.PE1
-                ' These levels equal APSINConst.POW_ZEROATT_PE1 to PE4, so keep both in step.
-                pow_zeroatt = -30
+                pow_zeroatt = APSINConst.POW_ZEROATT_PE1
             Case PEVERS.PE2
-                pow_zeroatt = -30
+                pow_zeroatt = APSINConst.POW_ZEROATT_PE2
             Case PEVERS.PE3
-                pow_zeroatt = -20
+                pow_zeroatt = APSINConst.POW_ZEROATT_PE3
             Case PEVERS.PE4
-                pow_zeroatt = -20
+                pow_zeroatt = APSINConst.POW_ZEROATT_PE4
             Case Else
                 Return False
         End Select
 
-        If lowPowA < pow_zeroatt Then
+        If lowPow < pow_zeroatt Then
             Return True
         Else
             Return False
@@ -592,7 +589,7 @@ Partial Public Class APSINGui
     End Sub
 
     '----------------------------------------------------------------------------
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         apFmPmCal = New APSINFMPMCAL(Me)
         apFmPmCal.Show()
     End Sub
@@ -748,11 +745,6 @@ Partial Public Class APSINGui
         Public Sub dothread()
             ics.Invoke(filename)
         End Sub
-    End Class
-
-    Private Class fwc
-        Public fwip As String
-        Public filename As String
     End Class
 
 #End Region

@@ -219,7 +219,7 @@ Partial Public Class APSINGui
     Friend WithEvents rbAmIntShapSine As System.Windows.Forms.RadioButton
     Friend WithEvents tbIPAddr As System.Windows.Forms.TextBox
     Friend WithEvents btnConnectTo As System.Windows.Forms.Button
-    Friend WithEvents afdasaera As System.Windows.Forms.TabControl
+    Friend WithEvents tabsDebug As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents tbXApem As System.Windows.Forms.TabPage
     Friend WithEvents tbAdfR0 As System.Windows.Forms.TextBox
@@ -515,7 +515,7 @@ Partial Public Class APSINGui
 
     Dim selc As Boolean
 
-    Dim isnull As Integer
+    Dim zero_count As Integer
     Dim EnableAutoSend As Boolean
 #End Region
 

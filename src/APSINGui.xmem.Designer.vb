@@ -33,7 +33,7 @@ Partial Class xmem
         Me.MEMORY = New System.Windows.Forms.ColumnHeader
         Me.Frequency = New System.Windows.Forms.ColumnHeader
         Me.Power = New System.Windows.Forms.ColumnHeader
-        Me.lblmenfreq = New System.Windows.Forms.Label
+        Me.lblmemfreq = New System.Windows.Forms.Label
         Me.txtmemfreq = New System.Windows.Forms.TextBox
         Me.lblmempwr = New System.Windows.Forms.Label
         Me.txtmempwr = New System.Windows.Forms.TextBox
@@ -79,15 +79,15 @@ Partial Class xmem
         Me.Power.Text = "Power [dBm]"
         Me.Power.Width = 90
         '
-        'lblmenfreq
+        'lblmemfreq
         '
-        Me.lblmenfreq.AutoSize = True
-        Me.lblmenfreq.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.lblmenfreq.Location = New System.Drawing.Point(9, 33)
-        Me.lblmenfreq.Name = "lblmenfreq"
-        Me.lblmenfreq.Size = New System.Drawing.Size(60, 13)
-        Me.lblmenfreq.TabIndex = 2
-        Me.lblmenfreq.Text = "Frequency:"
+        Me.lblmemfreq.AutoSize = True
+        Me.lblmemfreq.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.lblmemfreq.Location = New System.Drawing.Point(9, 33)
+        Me.lblmemfreq.Name = "lblmemfreq"
+        Me.lblmemfreq.Size = New System.Drawing.Size(60, 13)
+        Me.lblmemfreq.TabIndex = 2
+        Me.lblmemfreq.Text = "Frequency:"
         '
         'txtmemfreq
         '
@@ -123,7 +123,7 @@ Partial Class xmem
         Me.gbmem.Controls.Add(Me.txtmempwr)
         Me.gbmem.Controls.Add(Me.lblmempwr)
         Me.gbmem.Controls.Add(Me.txtmemfreq)
-        Me.gbmem.Controls.Add(Me.lblmenfreq)
+        Me.gbmem.Controls.Add(Me.lblmemfreq)
         Me.gbmem.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold)
         Me.gbmem.Location = New System.Drawing.Point(9, 182)
         Me.gbmem.Name = "gbmem"
@@ -222,7 +222,7 @@ Partial Class xmem
     Friend WithEvents MEMORY As System.Windows.Forms.ColumnHeader
     Friend WithEvents Frequency As System.Windows.Forms.ColumnHeader
     Friend WithEvents Power As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lblmenfreq As System.Windows.Forms.Label
+    Friend WithEvents lblmemfreq As System.Windows.Forms.Label
     Friend WithEvents txtmemfreq As System.Windows.Forms.TextBox
     Friend WithEvents lblmempwr As System.Windows.Forms.Label
     Friend WithEvents txtmempwr As System.Windows.Forms.TextBox

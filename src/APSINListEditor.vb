@@ -91,7 +91,7 @@ Public Class APSINListEditor
             ' Marks the scan as inactive before MemListOverviewAll resets the counter to 0.
             ' VisibleChanged also fires on Hide, so the Visible test keeps a rescan from running
             ' when the form is closed.
-            ListNoCb = &HE
+            ListNoCb = APSINConst.MEM_LIST_COUN
             MemListOverviewAll()
             ListRAMUpdate()
             apg.busyWin.setDisableObject(Nothing)       'repaires everything what was disabled when List Editor was closed
@@ -140,8 +140,7 @@ Public Class APSINListEditor
 
         'open file by user
         If apg.sfd1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim ufile As String = apg.sfd1.FileName
-            ListEditorToUserfile(ufile, listError)
+            ListEditorToUserfile(apg.sfd1.FileName, listError)
             'user information in case of error
             If listError.hasErr Then listError.Show("Error while saving list editor data:")
         End If
@@ -310,7 +309,7 @@ Public Class APSINListEditor
                 ' If the device is not connected, the counter is set to the "scan inactive" value
                 ' 14. Any late replies then fall into the error branch of MemListOverviewCb
                 ' instead of overwriting slots.
-                ListNoCb = &HE
+                ListNoCb = APSINConst.MEM_LIST_COUN
                 Exit For
             End If
         Next
@@ -327,7 +326,7 @@ Public Class APSINListEditor
         ' 2 … in arrival order, so this relies on the device answering the 14 queries in the order
         ' they were queued. A reply that arrives when no scan is active (ListNoCb = 14) is
         ' reported as a read error instead of being written to a slot.
-        If ListNoCb < &HE Then
+        If ListNoCb < APSINConst.MEM_LIST_COUN Then
             ListPoin = StrToI32(rcvString)
             MemListOverview(ListNoCb, ListPoin)
             ListNoCb = ListNoCb + 1
@@ -503,7 +502,6 @@ Public Class APSINListEditor
         Try
             Using SR As StreamReader = New StreamReader(Userfile)                         'open user file to read
                 Using SW As StreamWriter = New StreamWriter(Sendfile)                     'open APSIN file to write
-                    Dim Delim() As Char = CType(";", Char())
                     With ListPoinData
                         .Row = 0
                         DecToBin_ResetValidity()
@@ -535,7 +533,6 @@ Public Class APSINListEditor
 
         Try
             Using SR As StreamReader = New StreamReader(filename)                         'open user file to read
-                Dim Delim() As Char = CType(";", Char())
                 dgvListEdit.Rows.Clear()
                 With ListPoinData
                     .Row = 0
@@ -885,11 +882,11 @@ Public Class APSINListEditor
 
         If (apg.Pow_ExtAttCrossing(PowMin, PowMax) = True) Then
             'only if required
-            If DwelDelMin < 0.1 Then
+            If DwelDelMin < APSINConst.TIME_SWE_POW_CYC_MIN_PE Then
                 ' DwelDelMin_Line is a 0-based grid row, hence the + 1. It is never reset, but it
                 ' is only read after DwelDelMin has dropped below 0.1 in the current pass, which
                 ' means it was set in this pass.
-                le.Add("dwell+delay time setting too short, min " & ToStr(0.1) & " s" & NL & "    when using PE (power extension) for sweeping in line " & ToStr(DwelDelMin_Line + 1) & "")
+                le.Add("dwell+delay time setting too short, min " & ToStr(APSINConst.TIME_SWE_POW_CYC_MIN_PE) & " s" & NL & "    when using PE (power extension) for sweeping in line " & ToStr(DwelDelMin_Line + 1) & "")
             End If
         End If
     End Sub

@@ -272,7 +272,7 @@ Public Class APSINcomm
         End If
 
         Monitor.Exit(Me)
-        Return 0
+        Return SUCCESS
     End Function
     ''' <summary>
     ''' Must be called with the lock held. A WRITE whose MyRid is not NONE overwrites the send
@@ -284,9 +284,7 @@ Public Class APSINcomm
         If NewJob.MyType = APSINAsyncFunTypes.WRITE Then
             Dim NewWrite As APWRITE = NewJob
             If NewWrite.MyRid <> ReplaceID.NONE Then
-                Dim current As APSINAsyncFun
-                For Each cur As Object In JobQueue.ToArray
-                    current = cur
+                For Each current As APSINAsyncFun In JobQueue.ToArray
                     If current.MyType = APSINAsyncFunTypes.WRITE Then
                         Dim cur1 As APWRITE = current
                         If cur1.MyRid = NewWrite.MyRid Then

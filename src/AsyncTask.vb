@@ -264,12 +264,12 @@ Public Class FWUPLOAD
 
 
             ' ... to be able to unzip new FWs  there. Delte everything before
-            Dim foo As String
+            Dim old_file As String
             ' Only top-level files are removed, but the recursive Delete after the update clears
             ' subfolders too.
             files = IO.Directory.GetFiles(temp_path)
-            For Each foo In files
-                IO.File.Delete(foo)
+            For Each old_file In files
+                IO.File.Delete(old_file)
             Next
 
 
@@ -566,7 +566,6 @@ Public Class AVRFWUPLOAD
                 Dim arr() As String
                 Dim delim(0) As Char
                 Try
-                    delim = ","
                     delim(0) = "/"
                     ' Same "x/y" progress format as in FWUPLOAD; any other shape ends the upload
                     ' with a system error.
@@ -645,7 +644,7 @@ Public Class APAUTOCAL
 
         Me.Progress = 0
         ' Polling starts 3 s after the start command.
-        Thread.Sleep(3000)
+        Thread.Sleep(APSINConst.AUTOCAL_DELAY)
         While True
             ReDim rcvBuf(1024)
             Me.Result = APSINcomm.apsin_sock_gets(Me.Caller.sock_id, rcvBuf, rcvBuf.Length, ret_bytes)
@@ -659,15 +658,15 @@ Public Class APAUTOCAL
                     Me.Result = ViStatus.VI_SUCCESS
                     Exit While
                 Else
-                    Dim dummyarr() As String
+                    Dim partarr() As String
                     Dim delimarr(1) As Char
                     Try
                         delimarr(0) = "?"
                         delimarr(1) = "/"
-                        dummyarr = currstring.Split(delimarr)
+                        partarr = currstring.Split(delimarr)
                         ' Splits on both '?' and '/' and uses the first two fields as a fraction.
                         ' Example "30/120" gives 0.25 and then Result 25.
-                        Me.p_obj.a = Convert.ToDouble(dummyarr(0)) / Convert.ToDouble(dummyarr(1))
+                        Me.p_obj.a = Convert.ToDouble(partarr(0)) / Convert.ToDouble(partarr(1))
                     Catch MyException As Exception
                     End Try
                 End If

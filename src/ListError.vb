@@ -70,8 +70,7 @@ Public Class ListError
     Public Sub Show(ByVal Msg As String)
         ' With no errors nothing is shown and Msg is ignored.
         If Me.hasErr Then
-            Dim txt As String = getText(Msg)
-            MsgBox(txt, MsgBoxStyle.Exclamation)
+            MsgBox(getText(Msg), MsgBoxStyle.Exclamation)
         End If
     End Sub
 

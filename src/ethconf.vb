@@ -101,10 +101,7 @@ Public Class ethconf
     End Function
 
     Private Sub sendConfig()
-        Dim formatok As Boolean
-        formatok = formatAddresses()
-
-        If formatok = True Then
+        If formatAddresses() = True Then
 
             If CheckBox1.Checked = True Then
                 iApg.apsin_puts("SYST:COMM:LAN:CONF AUTO")
