@@ -47,6 +47,8 @@
 #define VI_ERROR_CONN_LOST (-1073807194)
 
 #define APSIN_PORT 18
+#define STRINGIZE(x) #x
+#define TO_STRING(x) STRINGIZE(x)
 
 static volatile unsigned int tmo_ms = 3000;
 /* The comm worker and the UI thread may both call in: one call at a time. */
@@ -522,7 +524,7 @@ int apsin_find_AP(unsigned char *devices, unsigned int tmo, int count, int *retC
             *--end = 0;
         memset(&hints, 0, sizeof hints);
         hints.ai_socktype = SOCK_DGRAM;
-        if (*host == 0 || getaddrinfo(host, "18", &hints, &res) != 0)
+        if (*host == 0 || getaddrinfo(host, TO_STRING(APSIN_PORT), &hints, &res) != 0)
             continue;
         fd = socket(res->ai_family, SOCK_DGRAM, 0);
         if (fd >= 0 && sendto(fd, "find/", 5, 0, res->ai_addr, res->ai_addrlen) == 5) {

@@ -7,7 +7,7 @@ Public Class AdvancedTests
     <Fact>
     Public Sub AdvancedKeepsOnlyTheUploadPageOfTheXTab()
         Ui.Start("ADVANCED")
-        Dim pages As String() = Eval(Function() Form.afdasaera.TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray())
+        Dim pages As String() = Eval(Function() Form.tabsDebug.TabPages.Cast(Of TabPage).Select(Function(p) p.Name).ToArray())
         Assert.Equal({"TabPage1"}, pages)
         Assert.Contains(Form.TabPageDebug, Eval(Function() Form.tabs.TabPages.Cast(Of TabPage).ToArray()))
         Assert.True(Eval(Function() Form.ADReadToolStripMenuItem.IsDisposed))

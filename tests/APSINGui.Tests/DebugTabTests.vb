@@ -4,7 +4,7 @@ Imports System.Threading
 
 Public Class DebugTabTests
     ' Commands go out once polling runs: the DEBUG release drops them while it connects
-    Friend Shared Sub Connected()
+    Friend Shared Sub ConnectDebugRelease()
         Ui.Start("DEBUG")
         Ui.Connect()
         Device.ClearLines()
@@ -27,7 +27,7 @@ Public Class DebugTabTests
 #Region "Transfers"
     <Fact>
     Public Sub SendBinaryPutsTheFileBehindDiagFwData()
-        Connected()
+        ConnectDebugRelease()
         Files.Enqueue(TempFile("ABCDEFGHIJ"))
         Click(Form.btnSendBinary)
         ExpectMessage("Binary send done!!!")
@@ -37,7 +37,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub UploadedTablesComeBackFromTheDownloads()
-        Connected()
+        ConnectDebugRelease()
         Dim cal As String = "1000000000;-0.5" & vbLf & "3000000000;-1.5" & vbLf
         Files.Enqueue(TempFile(cal))
         Click(Form.btnCalUpload)
@@ -65,7 +65,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub CalibrationFileMenuIsNotImplemented()
-        Connected()
+        ConnectDebugRelease()
         Files.Enqueue(TempFile("1;2" & vbLf))
         Click(Form.SendCalibrationFileToolStripMenuItem)
         ExpectMessage("Not implemented for use in asynchronous communication class")
@@ -78,7 +78,7 @@ Public Class DebugTabTests
 #Region "Direct communication and polling"
     <Fact>
     Public Sub ScpiAndAvrCommandsReachTheDevice()
-        Connected()
+        ConnectDebugRelease()
         Scpi("FREQ 2500000000")
         Run(Sub() Form.tbAVRCmd.Text = "led 1")
         Click(Form.btnAVRCmd)
@@ -88,7 +88,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub AnUnknownCommandShowsTheScpiErrorQueueUntilTheUserSaysNo()
-        Connected()
+        ConnectDebugRelease()
         Run(Sub() Form.cbPollSystErr.Checked = True)
         Scpi("BOGUS:CMD 1")
         Dim m As String = ExpectMessage("-113,""Undefined header""")
@@ -105,7 +105,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub DisabledPollingStaysOffAcrossAnUploadUntilEnabled()
-        Connected()
+        ConnectDebugRelease()
         Click(Form.btnDisablePolling)
         Assert.Equal("enable Polling", Eval(Function() Form.btnDisablePolling.Text))
         Thread.Sleep(700)
@@ -123,7 +123,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub CommDebugWindowShowsTheQueueAndCloses()
-        Connected()
+        ConnectDebugRelease()
         Click(Form.debugAPSINComm)
         Dim w As Global.APSINGui.commdebug = Shown(Of Global.APSINGui.commdebug)()
         ' A command waits while the slow AVR upload holds the worker
@@ -142,7 +142,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub AdcDisplayFollowsThePower()
-        Connected()
+        ConnectDebugRelease()
         Scpi("POW -22.5")
         WaitFor(Function() Form.lblADCVal.Text = "2.5002 V", "ADC shown")
         Assert.Equal(8192, Eval(Function() Form.pbADCVal.Value))
@@ -152,7 +152,7 @@ Public Class DebugTabTests
 #Region "Device settings"
     <Fact>
     Public Sub PmFmCalibrationWindowShowsTheDacValuesAndReadsThemAgain()
-        Connected()
+        ConnectDebugRelease()
         Scpi("LFO:FREQ 50000")
         Scpi("FM:STAT OFF")
         Scpi("PM:STAT OFF")
@@ -171,7 +171,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub AlcButtonTogglesTheDevicesAlc()
-        Connected()
+        ConnectDebugRelease()
         Click(Form.btnPowAlcDebug)
         Device.ExpectLine("POW:ALC OFF")
         Assert.Equal(Color.OrangeRed, Eval(Function() Form.btnPowAlcDebug.BackColor))
@@ -183,7 +183,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub ExtAttenuatorBitsGoOutOnApplyOrAtOnce()
-        Connected()
+        ConnectDebugRelease()
         Run(Sub()
                 Form.cbEattA.Checked = True
                 Form.cbEattC.Checked = True
@@ -204,7 +204,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub ModelByHandSetsTheLimitsAndAutoReadsTheDeviceAgain()
-        Connected()
+        ConnectDebugRelease()
         Run(Sub() Form.cbModelAuto.Checked = False)
         Assert.True(Eval(Function() Form.cbModel6G.Enabled))
         Run(Sub()
@@ -224,7 +224,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub SerialNumberIsWrittenToTheDevice()
-        Connected()
+        ConnectDebugRelease()
         Run(Sub() Form.tbSerialNo.Text = "62153300100077")
         Click(Form.btnDbgSendSerialno)
         ExpectMessage("Serial No. updated")
@@ -237,7 +237,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub ControllerMenuReadsTheAdAndWritesTheDds()
-        Connected()
+        ConnectDebugRelease()
         Click(Form.ADReadToolStripMenuItem)
         Device.ExpectLine("@13")
         Click(Form.DDSWriteToolStripMenuItem)
@@ -252,7 +252,7 @@ Public Class DebugTabTests
 #Region "Firmware"
     <Fact>
     Public Sub FirmwareFileSelectionTakesTheHighestBinaryNotAboveTheSerialNumber()
-        Connected()
+        ConnectDebugRelease()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "apsin-fw-" & Guid.NewGuid().ToString())
         Directory.CreateDirectory(dir)
         TempFile("x", Path.Combine(dir, "rcm6214220000.bin"))
@@ -267,7 +267,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub AvrFirmwareUploadShowsProgressThenResetsTheDisplay()
-        Connected()
+        ConnectDebugRelease()
         Files.Enqueue(TempFile(":00000001FF" & vbLf, "apsin-avr-" & Guid.NewGuid().ToString() & ".hex"))
         Click(Form.btnAvrFwUpload)
         Device.ExpectLine("mdispfw/")
@@ -280,7 +280,7 @@ Public Class DebugTabTests
 
     <Fact>
     Public Sub RcmFirmwareUploadGoesThroughTheLoaderAndDisconnects()
-        Connected()
+        ConnectDebugRelease()
         Files.Enqueue(TempFile("RCMFW", "apsin-rcm-" & Guid.NewGuid().ToString() & ".bin"))
         Click(Form.btnRcmFwUpload)
         Device.ExpectLine("# RCM firmware: 5 bytes")
@@ -303,7 +303,7 @@ End Class
 Public Class ApemTabTests
     <Fact>
     Public Sub ApplySendsTheRegistersFromR5DownThenTheBand()
-        DebugTabTests.Connected()
+        DebugTabTests.ConnectDebugRelease()
         Run(Sub()
                 Form.tbAdfR5.Text = "10000000000000000000000000000001"
                 Form.tbBand.Text = "3"
@@ -318,7 +318,7 @@ Public Class ApemTabTests
 
     <Fact>
     Public Sub ARegisterWithoutAll32BitsIsReportedAndSentAsZero()
-        DebugTabTests.Connected()
+        DebugTabTests.ConnectDebugRelease()
         Dim r3 As String = Eval(Function() Form.tbAdfR3.Text)
         Run(Sub() Form.tbAdfR3.Text = "101")
         Device.ClearLines()
@@ -331,7 +331,7 @@ Public Class ApemTabTests
 
     <Fact>
     Public Sub SendSendsEachCommandLine()
-        DebugTabTests.Connected()
+        DebugTabTests.ConnectDebugRelease()
         Run(Sub() Form.tbAdfCmd.Text = "FREQ 1500000000" & vbCrLf & "POW -5")
         Click(Form.btnAdfSend)
         Device.ExpectLine("POW -5")

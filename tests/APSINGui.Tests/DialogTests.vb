@@ -75,7 +75,7 @@ Public Class DialogTests
         ' The window's close box ends it as well
         Click(Form.Button3)
         m = Shown(Of xmem)()
-        Run(Sub() CType(m, Form).Close())
+        Run(Sub() m.Close())
         ' Polling, held while the dialog was open, goes on
         Device.ClearLines()
         Device.ExpectLine("OUTP:STAT?")
@@ -136,7 +136,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub NetworkConfigurationKeepsItsFieldsWhenTheDeviceDoesNotAnswer()
-        DebugTabTests.Connected()
+        DebugTabTests.ConnectDebugRelease()
         Click(Form.btnDisablePolling)
         Click(Form.btnnetconf)
         Dim n As ethconf = Shown(Of ethconf)()

@@ -61,9 +61,6 @@ Public Module Ui
         Dim cfg As Configuration = CType(sys.GetType().GetProperty("Configuration", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(sys), Configuration)
         cfg.AppSettings.Settings.Remove("GuiVersion")
         cfg.AppSettings.Settings.Add("GuiVersion", rel)
-
-
-
         Release = rel
         Form = Nothing
         UiThread = New Thread(AddressOf UiMain)
@@ -99,8 +96,6 @@ Public Module Ui
     End Function
 
     Public Sub StopProgram()
-
-
         If Form IsNot Nothing AndAlso Not Form.IsDisposed AndAlso UiThread.IsAlive Then
 
             Try
@@ -273,7 +268,6 @@ Public Module Ui
     End Sub
 
     Public Sub Click(ByVal item As ToolStripItem)
-
         Run(Sub() item.PerformClick())
     End Sub
 
@@ -353,7 +347,8 @@ Public Module Ui
 End Module
 
 ''' <summary>
-''' The instrument stand-in, started by the tests on 127.0.0.1. Its output lists each command
+''' The instrument stand-in, started by the tests on Address (127.0.0.1 unless APSIN_TEST_ADDRESS
+''' names another). Its output lists each command
 ''' it received.
 ''' </summary>
 Public Module Device
@@ -411,8 +406,7 @@ Public Module Device
             Dim s As NetworkStream = c.GetStream()
             Dim b() As Byte = System.Text.Encoding.ASCII.GetBytes(cmd & vbLf)
             s.Write(b, 0, b.Length)
-            Dim r As New StreamReader(s)
-            Return r.ReadLine().Trim()
+            Return New StreamReader(s).ReadLine().Trim()
         End Using
     End Function
 
