@@ -135,7 +135,7 @@ Public Class WRITEFROMFILERABBIT
     End Sub
 
     ''' <summary>
-    ''' Sequence: command line, file upload with progress in p_obj.a, then one reply line of up to
+    ''' Sequence: command line, file upload with progress in p_obj.Fraction, then one reply line of up to
     ''' 1024 bytes.
     ''' </summary>
     Public Overrides Sub AsyncSub()
@@ -144,7 +144,7 @@ Public Class WRITEFROMFILERABBIT
             Me.Caller.Parent.Invoke(Me.Caller.RaiseTimeoutSync)
             Exit Sub
         End If
-        Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, Path, Me.p_obj.a)
+        Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, Path, Me.p_obj.Fraction)
         If Me.Result = ViStatus.VI_ERROR_TMO Then
             MsgBox("Timeout in sock_putfile()")
             Me.Caller.Parent.Invoke(Me.Caller.RaiseTimeoutSync)
@@ -353,7 +353,7 @@ Public Class FWUPLOAD
                 Exit Function
             End If
 
-            Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, System.Text.Encoding.Default.GetBytes(HCbin), Me.p_obj.a)
+            Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, System.Text.Encoding.Default.GetBytes(HCbin), Me.p_obj.Fraction)
             If Me.Result = ViStatus.VI_ERROR_TMO Then
                 MsgBox("Timeout while sending AVR FW file")
                 Me.Caller.Parent.Invoke(Me.Caller.RaiseTimeoutSync)
@@ -390,13 +390,13 @@ Public Class FWUPLOAD
                             Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
                             Exit Function
                         End If
-                        Me.p_obj.a = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
+                        Me.p_obj.Fraction = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
                         ' Keeps the fraction within 0..1; "x/0" with positive x gives infinity and
                         ' is clamped to 1.
-                        If Me.p_obj.a < 0 Then
-                            Me.p_obj.a = 0
-                        ElseIf Me.p_obj.a > 1 Then
-                            Me.p_obj.a = 1
+                        If Me.p_obj.Fraction < 0 Then
+                            Me.p_obj.Fraction = 0
+                        ElseIf Me.p_obj.Fraction > 1 Then
+                            Me.p_obj.Fraction = 1
                         End If
                     Catch MyException As Exception
                     End Try
@@ -406,8 +406,8 @@ Public Class FWUPLOAD
         End If
 
         ' The loader works from the IP bytes and the full RCM path rather than the open socket,
-        ' and updates p_obj.a as it goes.
-        Me.Result = APSINcomm.loader(Me.ip, System.Text.Encoding.Default.GetBytes(RCMbin), Me.p_obj.a)
+        ' and updates p_obj.Fraction as it goes.
+        Me.Result = APSINcomm.loader(Me.ip, System.Text.Encoding.Default.GetBytes(RCMbin), Me.p_obj.Fraction)
 
         Return CInt(Me.Result)
     End Function
@@ -539,7 +539,7 @@ Public Class AVRFWUPLOAD
             Exit Sub
         End If
 
-        Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, Me.path, Me.p_obj.a)
+        Me.Result = APSINcomm.apsin_sock_putfile(Me.Caller.sock_id, Me.path, Me.p_obj.Fraction)
         If Me.Result = ViStatus.VI_ERROR_TMO Then
             MsgBox("Timeout while sending AVR FW file")
             Me.Caller.Parent.Invoke(Me.Caller.RaiseTimeoutSync)
@@ -574,11 +574,11 @@ Public Class AVRFWUPLOAD
                         Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
                         Exit Sub
                     End If
-                    Me.p_obj.a = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
-                    If Me.p_obj.a < 0 Then
-                        Me.p_obj.a = 0
-                    ElseIf Me.p_obj.a > 1 Then
-                        Me.p_obj.a = 1
+                    Me.p_obj.Fraction = Convert.ToDouble(arr(0)) / Convert.ToDouble(arr(1))
+                    If Me.p_obj.Fraction < 0 Then
+                        Me.p_obj.Fraction = 0
+                    ElseIf Me.p_obj.Fraction > 1 Then
+                        Me.p_obj.Fraction = 1
                     End If
                 Catch MyException As Exception
                 End Try
@@ -610,8 +610,8 @@ Public Class RCMFWUPLOAD
         Me.Result = ViStatus.VI_ERROR_SYSTEM_ERROR
     End Sub
     Public Overrides Sub AsyncSub()
-        ' Uses the IP and path directly and reports progress through p_obj.a.
-        Me.Result = APSINcomm.loader(Me.ip, Me.path, Me.p_obj.a)
+        ' Uses the IP and path directly and reports progress through p_obj.Fraction.
+        Me.Result = APSINcomm.loader(Me.ip, Me.path, Me.p_obj.Fraction)
     End Sub
     Public Overrides Sub CallbSub()
         Me.Caller.Parent.Invoke(Callback, New Object() {Me.Result})
@@ -666,14 +666,14 @@ Public Class APAUTOCAL
                         partarr = currstring.Split(delimarr)
                         ' Splits on both '?' and '/' and uses the first two fields as a fraction.
                         ' Example "30/120" gives 0.25 and then Result 25.
-                        Me.p_obj.a = Convert.ToDouble(partarr(0)) / Convert.ToDouble(partarr(1))
+                        Me.p_obj.Fraction = Convert.ToDouble(partarr(0)) / Convert.ToDouble(partarr(1))
                     Catch MyException As Exception
                     End Try
                 End If
                 ' While calibration runs, Result holds a percentage rather than a ViStatus. The
                 ' final value is VI_SUCCESS after "done", the timeout status, or the last
                 ' percentage.
-                Me.Result = Convert.ToInt32(Me.p_obj.a * 100)
+                Me.Result = Convert.ToInt32(Me.p_obj.Fraction * 100)
 
                 ' The callback fires only when the percentage changes, and since Progress starts
                 ' at 0, an initial 0% is never reported.

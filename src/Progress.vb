@@ -1,6 +1,6 @@
 Public Class Progress
 
-    Public a As Double = 0.0
+    Public Fraction As Double = 0.0
     Public Bytes As Integer
     Public Lines As Integer
 
