@@ -550,7 +550,8 @@ Partial Public Class APSINGui
         End If
     End Sub
     Private Sub handleQuesModCond(ByVal QuesModCond As Integer) Handles apsinpoll.evQuesModCond
-        ' Each modulation has a pair of bits, the MAX bit before the MIN bit. If both bits of a pair are set, only the first, "too high" message is shown.
+        ' Each modulation has a pair of bits, the MAX bit before the MIN bit. If both bits of a
+        ' pair are set, only the first, "too high" message is shown.
         If (QuesModCond And QUES_MODflags.FM_SENS_MAX) Then
             lblQuesModFm.Text = "SENSITIVITY TOO HIGH"
         ElseIf (QuesModCond And QUES_MODflags.FM_SENS_MIN) Then

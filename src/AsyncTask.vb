@@ -135,8 +135,8 @@ Public Class WRITEFROMFILERABBIT
     End Sub
 
     ''' <summary>
-    ''' Sequence: command line, file upload with progress in p_obj.Fraction, then one reply line of up to
-    ''' 1024 bytes.
+    ''' Sequence: command line, file upload with progress in p_obj.Fraction, then one reply line
+    ''' of up to 1024 bytes.
     ''' </summary>
     Public Overrides Sub AsyncSub()
         Me.Result = APSINcomm.apsin_sock_puts(Me.Caller.sock_id, sndBuf, sndBuf.Length, retCount)

@@ -40,7 +40,7 @@ Public Class sweeptbl
 
     Private Sub UpdateProgress()
         If Dir = FILEDIR.SEND Then
-            ' a is the fraction sent, 0 to 1
+            ' Fraction is the part sent, 0 to 1
             ProgressBar1.Value = CInt(Math.Max(0, Math.Min(1, ProgressObj.Fraction)) * ProgressBar1.Maximum)
         Else
             lblCount.Text = ProgressObj.Bytes & " bytes, " & ProgressObj.Lines & " lines received"

@@ -1,6 +1,7 @@
-' Stand-in for Windows' regedit.exe. Only what Info > Export Config (exportconf in src/APSINGui.ConfigFirmwareTrigger.vb)
-' runs is here: "regedit /e file key" writes the key, all its subkeys and their values to file in the
-' text form of a Windows registry export. The registry is read through Microsoft.Win32.Registry.
+' Stand-in for Windows' regedit.exe. Only what Info > Export Config (exportconf in
+' src/APSINGui.ConfigFirmwareTrigger.vb) runs is here: "regedit /e file key" writes the key, all its
+' subkeys and their values to file in the text form of a Windows registry export. The registry is
+' read through Microsoft.Win32.Registry.
 Imports Microsoft.Win32
 
 Module regedit
